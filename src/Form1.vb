@@ -83,6 +83,9 @@ Partial Public Class Form1
         AddHandler Load, AddressOf Form1_Load
     End Sub
 
+    Private Sub Form1_Load(sender As Object, e As EventArgs)
+    End Sub
+
     '''<summary>
     '''Zeigt das Fenster nach Drücken des Hotkeys an
     '''</summary>
@@ -439,7 +442,7 @@ Partial Public Class Form1
     '''Öffnet das Fenster zum Hinzufügen eines Programms
     '''</summary>
     Private Sub ProgrammZurListeHinzufügenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ProgrammZurListeHinzufügenToolStripMenuItem.Click
-        ending = "False"
+        ending = "false"
 
         add.names = names
         add.category = category

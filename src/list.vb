@@ -107,7 +107,7 @@ Public Class list
         ' is changed in place, so later calls find nothing left to replace.
         For a = 0 To startfiles.Length - 1
             If startfiles(a).Contains("%DRIVE%") Then
-                startfiles(a) = startfiles(a).Replace("%DRIVE%", Left(My.Application.Info.DirectoryPath, 2))
+                startfiles(a) = startfiles(a).Replace("%DRIVE%", Strings.Left(My.Application.Info.DirectoryPath, 2))
             End If
         Next
 
@@ -656,7 +656,7 @@ Public Class list
         ' %DRIVE% in arguments is expanded only here at launch, unlike start files, which are
         ' expanded in loaditems.
         If test.Contains("%DRIVE%") Then
-            install.StartInfo.Arguments = test.Replace("%DRIVE%", Left(My.Application.Info.DirectoryPath, 2))
+            install.StartInfo.Arguments = test.Replace("%DRIVE%", Strings.Left(My.Application.Info.DirectoryPath, 2))
 
 
         Else
@@ -720,7 +720,7 @@ Public Class list
                     ' Working directory is the full path minus the file name. "E:\Kit" &
                     ' "\Programme" & "\Tool\a.exe" gives "E:\Kit\Programme\Tool\" as the
                     ' directory.
-                    startProcess(Left(System.IO.Path.GetFullPath(My.Application.Info.DirectoryPath & "\Programme" & startfiles(currentIndex).ToString), System.IO.Path.GetFullPath(My.Application.Info.DirectoryPath & "\Programme" & startfiles(currentIndex)).Length - System.IO.Path.GetFileName(My.Application.Info.DirectoryPath & "\Programme" & startfiles(currentIndex)).Length), My.Application.Info.DirectoryPath & "\Programme" & startfiles(currentIndex))
+                    startProcess(Strings.Left(System.IO.Path.GetFullPath(My.Application.Info.DirectoryPath & "\Programme" & startfiles(currentIndex).ToString), System.IO.Path.GetFullPath(My.Application.Info.DirectoryPath & "\Programme" & startfiles(currentIndex)).Length - System.IO.Path.GetFileName(My.Application.Info.DirectoryPath & "\Programme" & startfiles(currentIndex)).Length), My.Application.Info.DirectoryPath & "\Programme" & startfiles(currentIndex))
                 ElseIf startfiles(currentIndex).StartsWith("http://") Or startfiles(currentIndex).StartsWith("https://") Then
 
                     ' Links open through the shell directly, not through install. So the window is
@@ -730,7 +730,7 @@ Public Class list
                 Else
                     ' A relative start file resolves against the current directory, both here and
                     ' in the existence check in loaditems.
-                    startProcess(Left(System.IO.Path.GetFullPath(startfiles(currentIndex)), System.IO.Path.GetFullPath(startfiles(currentIndex)).Length - System.IO.Path.GetFileName(startfiles(currentIndex)).Length), startfiles(currentIndex))
+                    startProcess(Strings.Left(System.IO.Path.GetFullPath(startfiles(currentIndex)), System.IO.Path.GetFullPath(startfiles(currentIndex)).Length - System.IO.Path.GetFileName(startfiles(currentIndex)).Length), startfiles(currentIndex))
                 End If
             Catch ex As Exception
 
