@@ -83,7 +83,188 @@ Partial Public Class Form1
         AddHandler Load, AddressOf Form1_Load
     End Sub
 
+    '''<summary>
+    '''Lädt Sprache, Einstellungen, Skin, Einträge, Aktionen und Schaltflächen
+    '''</summary>
     Private Sub Form1_Load(sender As Object, e As EventArgs)
+        Dim ini As String = My.Application.Info.DirectoryPath & "\uss_data\settings.ini"
+        If opening.opened = "true" Then splash.Show()
+        sprachdb.loadDB(INIAccess.INIRead(ini, "Einstellungen", "Language", "Deutsch"))
+
+        ' einstellungen(i) holds keys(i) with defaults(i); index 16 has no key and stays empty.
+        Dim keys() As String = {"UseCategories", "ShowDriveState", "ShowButtons", "CompactList", "AlwaysOnTop", "HideOnClick", "DriveStateView", "Sorting", "WaitForExit", "TrayClick", "AutoHide", "StartHidden", "FileManager", "FileManagerPath", "ExplorerTree", "HideOtherCategory", "", "TrayNotify"}
+        Dim defaults() As String = {"Yes", "Yes", "Yes", "No", "No", "True", "Used", "None", "Yes", "No", "", "No", "Windows-Explorer", "", "No", "False", "", "True"}
+        For i = 0 To 17
+            einstellungen(i) = INIAccess.INIRead(ini, "Einstellungen", keys(i), defaults(i))
+        Next
+
+        'Skin: Punkte "X;Y", Größen "W;H" und Farben "A;R;G;B" aus skin.ini
+        skin = INIAccess.INIRead(ini, "Einstellungen", "Skin", "Standard")
+        Dim pfad As String = My.Application.Info.DirectoryPath & "\uss_data\Skins\" & skin & "\"
+        Dim werte = Function(key As String) Array.ConvertAll(INIAccess.INIRead(pfad & "skin.ini", "Skin", key).Split(";"c), Function(s) CInt(s))
+        Dim punkt = Function(key As String) New Point(werte(key)(0), werte(key)(1))
+        Dim farbton = Function(key As String) Color.FromArgb(werte(key)(0), werte(key)(1), werte(key)(2), werte(key)(3))
+        ' Read through a stream, since GDI+ under Mono does not map the backslashes of the path.
+        Dim bild = Function(datei As String) Image.FromStream(New MemoryStream(File.ReadAllBytes(datei)))
+        bgimage = New Bitmap(bild(pfad & "background.png"))
+        listbg = GetPicturePart(bgimage, New Rectangle(List1.Location, List1.Size))
+        bg.facebitmap = bgimage
+        bg.lblcategorie = punkt("CategoryLabelLocation")
+        bg.lblcategorie1 = farbton("CategoryLabelColor")
+        bg.progress = punkt("DriveStateLocation")
+        bg.progress2(0) = werte("DriveStateSize")(0)
+        bg.progress2(1) = werte("DriveStateSize")(1)
+        bg.progress1 = bild(pfad & "progress.png")
+        bg.fill = farbton("DriveStateColor")
+        bg.speicher = farbton("DriveStateTextColor")
+        bg.minimize = bild(pfad & "exit.png")
+        bg.minimizehover = bild(pfad & "exithover.png")
+        bg.PictureBox1.Location = punkt("ExitImageLocation")
+        bg.PictureBox1.Size = bg.minimize.Size
+        bg.options = INIAccess.INIRead(pfad & "skin.ini", "Skin", "OptionsImageLocation") <> ""
+        If bg.options Then
+            bg.options1 = bild(pfad & "options.png")
+            bg.optionshover = bild(pfad & "optionshover.png")
+            bg.PictureBox2.Location = punkt("OptionsImageLocation")
+            bg.PictureBox2.Size = bg.options1.Size
+            bg.PictureBox2.Visible = True
+        End If
+        bg.loading()
+
+        ' The saved position counts only while the screen still has the size written with it.
+        StartPosition = FormStartPosition.Manual
+        Dim position As String = INIAccess.INIRead(ini, "Einstellungen", "LastWindowPosition", "")
+        If position <> "" And INIAccess.INIRead(ini, "Einstellungen", "LastScreenResolution", "") = BildschirmBreite() & ";" & My.Computer.Screen.Bounds.Height Then
+            Location = New Point(position.Split(";"c)(0), position.Split(";"c)(1))
+        Else
+            CenterToScreen()
+        End If
+        bg.Show()
+        bg.Location = Location
+
+        'Kategorien
+        ComboBox1.Items.Add(language(147))
+        Dim kategorien As Boolean = False
+        For Each zeile As String In File.ReadAllLines(ini)
+            If zeile.StartsWith("[") Then
+                kategorien = zeile.StartsWith("[Kategorien")
+            ElseIf kategorien And zeile <> "" Then
+                ComboBox1.Items.Add(zeile)
+            End If
+        Next
+        If einstellungen(15) <> "True" Then ComboBox1.Items.Add(language(3))
+        ComboBox1.SelectedIndex = 0
+        ComboBox1.Visible = einstellungen(0) = "Yes"
+
+        'Einträge; ImageList1 bekommt die Symbole in derselben Reihenfolge
+        Dim n As Integer = 0
+        Do While INIAccess.INIRead(ini, "Programm " & n + 1, "Name") <> ""
+            ReDim Preserve names(n), descriptions(n), category(n), startfiles(n), arguments(n), symbols(n)
+            names(n) = INIAccess.INIRead(ini, "Programm " & n + 1, "Name")
+            descriptions(n) = INIAccess.INIRead(ini, "Programm " & n + 1, "Beschreibung")
+            category(n) = INIAccess.INIRead(ini, "Programm " & n + 1, "Kategorie")
+            startfiles(n) = INIAccess.INIRead(ini, "Programm " & n + 1, "Start")
+            arguments(n) = INIAccess.INIRead(ini, "Programm " & n + 1, "Parameter")
+            symbols(n) = INIAccess.INIRead(ini, "Programm " & n + 1, "Symbol")
+            If My.Computer.FileSystem.FileExists(symbols(n).Replace("%DRIVE%", Strings.Left(My.Application.Info.DirectoryPath, 2))) Then
+                ImageList1.Images.Add(bild(symbols(n).Replace("%DRIVE%", Strings.Left(My.Application.Info.DirectoryPath, 2))))
+            Else
+                Dim ic As Icon = GetDefaultIcon(IIf(startfiles(n).StartsWith("\"), My.Application.Info.DirectoryPath & "\Programme" & startfiles(n), startfiles(n).Replace("%DRIVE%", Strings.Left(My.Application.Info.DirectoryPath, 2))))
+                If ic Is Nothing Then ImageList1.Images.Add(My.Resources.world) Else ImageList1.Images.Add(ic)
+            End If
+            n += 1
+        Loop
+        List1.names = names
+        List1.descriptions = descriptions
+        List1.category = category
+        List1.startfiles = startfiles
+        List1.arguments = arguments
+        List1.ImageList1 = ImageList1
+        List1.bg = listbg
+        List1.BackgroundImage = listbg
+        List1.farbetitel = werte("TitleColor")
+        List1.farbebeschreibung = werte("DescriptionColor")
+        List1.farbeborder = werte("BorderColor")
+        If names(0) <> "" Then
+            If einstellungen(7) = "Name" Then
+                NachAlphabetToolStripMenuItem_Click(Nothing, Nothing)
+            ElseIf einstellungen(7) = "Category" Then
+                NachKategorieToolStripMenuItem_Click(Nothing, Nothing)
+            Else
+                List1.loaditems(ComboBox1.Text, einstellungen(3) = "Yes")
+            End If
+            For i = 0 To names.Length - 1
+                StartToolStripMenuItem.DropDownItems.Add(names(i), ImageList1.Images(i))
+            Next
+            StartToolStripMenuItem.Enabled = True
+        End If
+        AddHandler StartToolStripMenuItem.DropDownItemClicked, AddressOf tsi2_DropDownItemClicked
+
+        'Aktionen ab Index 1
+        n = 1
+        Do While INIAccess.INIRead(ini, "Aktion " & n, "Name") <> ""
+            ReDim Preserve action(n), action1(n), action2(n), action3(n), action4(n)
+            action(n) = INIAccess.INIRead(ini, "Aktion " & n, "Name")
+            action1(n) = INIAccess.INIRead(ini, "Aktion " & n, "Nachfragen")
+            action2(n) = INIAccess.INIRead(ini, "Aktion " & n, "Pfad")
+            action3(n) = IIf(INIAccess.INIRead(ini, "Aktion " & n, "Zeitpunkt") = "Exit", language(154), language(153))
+            action4(n) = INIAccess.INIRead(ini, "Aktion " & n, "Parameter")
+            AktionenToolStripMenuItem.DropDownItems.Add(action(n))
+            AktionenToolStripMenuItem.Enabled = True
+            n += 1
+        Loop
+
+        'Ordner-Schaltflächen aus buttons.uss: Name;Ziel;;;;;Icon:N, gestellt nach Buttons "X;Y;Abstand"
+        For i = 0 To 2
+            abstand(i) = werte("Buttons")(i)
+        Next
+        If File.Exists(My.Application.Info.DirectoryPath & "\uss_data\buttons.uss") Then
+            ordner2 = File.ReadAllLines(My.Application.Info.DirectoryPath & "\uss_data\buttons.uss")
+            ReDim schaltflächen(ordner2.Length - 1), ziele(ordner2.Length - 1)
+            For i = 0 To ordner2.Length - 1
+                ziele(i) = ordner2(i).Split(";"c)(1)
+                schaltflächen(i) = New VistaButton
+                schaltflächen(i).Text = ordner2(i).Split(";"c)(0)
+                schaltflächen(i).Image = ImageList2.Images(CInt(ordner2(i).Split(";"c)(6).Replace("Icon:", "")))
+                schaltflächen(i).TextAlign = ContentAlignment.MiddleLeft
+                schaltflächen(i).Size = VistaButton4.Size
+                schaltflächen(i).Location = New Point(abstand(0), abstand(1) + i * abstand(2))
+                schaltflächen(i).Visible = einstellungen(2) = "Yes"
+                AddHandler schaltflächen(i).Click, AddressOf schaltflächen_click
+                Controls.Add(schaltflächen(i))
+            Next
+        End If
+        ' Without button.png the skin uses the built-in button pictures.
+        button1 = My.Resources.normal
+        button2 = My.Resources.hover
+        button3 = My.Resources.pressed
+        If File.Exists(pfad & "button.png") Then
+            button1 = bild(pfad & "button.png")
+            button2 = bild(pfad & "buttonhover.png")
+            button3 = bild(pfad & "buttonpressed.png")
+        End If
+        For Each knopf As VistaButton In Controls.OfType(Of VistaButton)()
+            knopf._backimg = button1
+            knopf._backimgover = button2
+            knopf._backimgpressed = button3
+            knopf.BackgroundImage = button1
+        Next
+
+        StartToolStripMenuItem.Text = language(118)
+        AktionenToolStripMenuItem.Text = language(119)
+        ProgrammZurListeHinzufügenToolStripMenuItem.Text = language(120)
+        SortierenToolStripMenuItem.Text = language(121)
+        NachAlphabetToolStripMenuItem.Text = language(122)
+        NachKategorieToolStripMenuItem.Text = language(123)
+        OptionenToolStripMenuItem.Text = language(124)
+        ÜberToolStripMenuItem.Text = language(125)
+        BeendenUndUSBStickEntfernenToolStripMenuItem.Text = language(200)
+        ProgrammBeendneToolStripMenuItem.Text = language(126)
+        VistaButton4.Text = language(1)
+        VistaButton5.Text = language(124)
+
+        angezeigt = IIf(einstellungen(11) = "Yes", "false", "true")
+        allowed = "true"
     End Sub
 
     '''<summary>

@@ -72,7 +72,7 @@ Public Class bg
 
 
         Dim col As SolidBrush
-        col = New SolidBrush(Color.FromArgb(lblcategorie1.A, lblcategorie1.R, lblcategorie1.B, lblcategorie1.G))
+        col = New SolidBrush(Color.FromArgb(lblcategorie1.A, lblcategorie1.R, lblcategorie1.G, lblcategorie1.B))
 
         Dim col2 As SolidBrush
         col2 = New SolidBrush(Me.fill)

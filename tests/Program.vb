@@ -2,11 +2,19 @@ Imports System.IO
 Imports System.Reflection
 
 ''' <summary>
-''' What the tests share: the program's data folder, fresh settings, and raising a control's event
-''' or calling a form's handler as a user's click would.
+''' What the tests share: the program's data folder, fresh settings, calling a form's handler as a
+''' user's click would, and answering the message boxes the program shows.
 ''' </summary>
 Module Program
     Friend ReadOnly Data As String = My.Application.Info.DirectoryPath & "\uss_data\"
+
+    ''' <summary>
+    ''' Texts of the message boxes shown since the last Reset; each is answered with Answer (or
+    ''' its first button) as soon as it shows.
+    ''' </summary>
+    Friend Messages As New List(Of String)
+    Friend Answer As DialogResult = DialogResult.OK
+    Private WithEvents Answerer As New Timer With {.Interval = 50, .Enabled = True}
 
     ''' <summary>
     ''' Writes settings.ini and buttons.uss as given (buttons may be Nothing) and closes every form
@@ -17,6 +25,8 @@ Module Program
             f.Dispose()
         Next
         opening.opened = "true"
+        Messages.Clear()
+        Answer = DialogResult.OK
         Directory.CreateDirectory(Data)
         If settings Is Nothing Then File.Delete(Data & "settings.ini") Else File.WriteAllText(Data & "settings.ini", settings)
         If buttons IsNot Nothing Then File.WriteAllText(Data & "buttons.uss", buttons)
@@ -34,8 +44,13 @@ Module Program
         Loop
     End Function
 
-    Friend Sub Click(ByVal control As Control)
-        Invoke(control, "OnClick", EventArgs.Empty)
-        Application.DoEvents()
+    Private Sub Answerer_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Answerer.Tick
+        For Each f As Form In Application.OpenForms.Cast(Of Form).Where(Function(x) x.GetType().Name = "MessageBoxForm").ToList()
+            Messages.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(f)))
+            Dim buttons() As System.Windows.Forms.Button = CType(f.GetType().GetField("buttons", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(f), System.Windows.Forms.Button())
+            Dim pick As System.Windows.Forms.Button = buttons.FirstOrDefault(Function(b) b IsNot Nothing AndAlso b.DialogResult = Answer)
+            If pick Is Nothing Then pick = buttons(0)
+            pick.PerformClick()
+        Next
     End Sub
 End Module

@@ -1,0 +1,64 @@
+Imports System.IO
+
+''' <summary>
+''' The jobs that reach Windows and other programs through the stand-ins of stubs/: the hotkey,
+''' the folder buttons' file managers and the eject tool.
+''' </summary>
+Public Class StandInTests
+    Private Shared ReadOnly Log As String = Environment.GetEnvironmentVariable("STUB_LOG")
+    Private Shared ReadOnly Target As String = My.Application.Info.DirectoryPath & "\Ordner"
+
+    Private Shared Function Open(ByVal settings As String) As Form1
+        Reset("[Einstellungen]" & vbLf & "Language=Deutsch" & vbLf & "FirstRun=False" & vbLf & settings, "Ordner;" & Target & ";;;;;Icon:37" & vbLf)
+        File.Delete(Log)
+        My.Forms.Form1.Show()
+        Application.DoEvents()
+        Return My.Forms.Form1
+    End Function
+
+    Private Shared Function Logged() As String
+        For i = 1 To 50
+            If File.Exists(Log) Then Return File.ReadAllText(Log).Trim()
+            Threading.Thread.Sleep(100)
+        Next
+        Return ""
+    End Function
+
+    <Fact>
+    Public Sub HotkeyShowsTheHiddenWindow()
+        Dim f As Form1 = Open("")
+        f.ContextMenuStrip1.Show()
+        f.ZeigenVersteckenToolStripMenuItem.PerformClick()
+        Assert.False(f.Visible)
+        Invoke(f, "WndProc", Message.Create(f.Handle, Form1.WM_HOTKEY, New IntPtr(9), IntPtr.Zero))
+        Assert.True(f.Visible)
+        Assert.Equal("true", f.angezeigt)
+    End Sub
+
+    <Theory>
+    <InlineData("Windows-Explorer", "No", "explorer.exe """ & "{0}""")>
+    <InlineData("Windows-Explorer", "Yes", "explorer.exe /e, ""{0}""")>
+    <InlineData("Total Commander", "No", "TOTALCMD.exe /L=""{0}"" /R={1}")>
+    <InlineData("SpeedCommander", "No", "SpeedCommander.exe /L:""{0}"" /R:{1}")>
+    Public Sub FolderButtonMakesTheFolderAndOpensItInTheFileManager(ByVal manager As String, ByVal tree As String, ByVal expected As String)
+        Directory.CreateDirectory(Target)
+        Directory.Delete(Target)
+        Dim f As Form1 = Open("FileManager=" & manager & vbLf & "FileManagerPath=" & Environment.GetEnvironmentVariable("STUBS") & "/cmd" & vbLf & "ExplorerTree=" & tree & vbLf)
+        f.schaltflächen(0).PerformClick()
+        Assert.True(Directory.Exists(Target))
+        Assert.Equal(String.Format(expected, Target, Strings.Left(My.Application.Info.DirectoryPath, 3)).Replace("""", ""), Logged().Replace("""", ""))
+    End Sub
+
+    <Fact>
+    Public Sub EjectItemShowsTheNoticeAndStartsTheEjectTool()
+        Dim f As Form1 = Open("")
+        File.Copy(Environment.GetEnvironmentVariable("STUBS") & "/cmd/EjectUSB.exe", Data & "EjectUSB.exe", True)
+        f.ContextMenuStrip1.Show()
+        Assert.True(f.BeendenUndUSBStickEntfernenToolStripMenuItem.Enabled)
+        f.BeendenUndUSBStickEntfernenToolStripMenuItem.PerformClick()
+        Assert.Equal({sprachdb.language(199)}, Messages)
+        Assert.Equal("EjectUSB.exe /eject /force /nomsg", Logged())
+        Assert.True(f.IsDisposed)
+        File.Delete(Data & "EjectUSB.exe")
+    End Sub
+End Class
