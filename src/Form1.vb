@@ -142,7 +142,8 @@ Partial Public Class Form1
         bg.Show()
         bg.Location = Location
 
-        'Kategorien
+        'Kategorien; addkategorie and add may have filled the box of a Form1 not shown yet
+        ComboBox1.Items.Clear()
         ComboBox1.Items.Add(language(147))
         Dim kategorien As Boolean = False
         For Each zeile As String In File.ReadAllLines(ini)

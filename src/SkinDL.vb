@@ -187,13 +187,14 @@ MessageBoxIcon.Error)
         Catch ex As Exception
         End Try
         Try
+            ' skin.ini is read below, so it is fetched first and at once, before the other downloads.
+            My.Computer.Network.DownloadFile("http://www.skinserver.example/skins/" & ListBox1.SelectedItem & "/skin.ini", My.Application.Info.DirectoryPath & "\uss_data\Skins\" & ListBox1.SelectedItem & "\skin.ini")
             DownloadFile1("http://www.skinserver.example/skins/" & ListBox1.SelectedItem & "/progress.png", My.Application.Info.DirectoryPath & "\uss_data\Skins\" & ListBox1.SelectedItem & "\progress.png")
             DownloadFile1("http://www.skinserver.example/skins/" & ListBox1.SelectedItem & "/preview.png", My.Application.Info.DirectoryPath & "\uss_data\Skins\" & ListBox1.SelectedItem & "\preview.png")
             DownloadFile1("http://www.skinserver.example/skins/" & ListBox1.SelectedItem & "/exithover.png", My.Application.Info.DirectoryPath & "\uss_data\Skins\" & ListBox1.SelectedItem & "\exithover.png")
             DownloadFile1("http://www.skinserver.example/skins/" & ListBox1.SelectedItem & "/exit.png", My.Application.Info.DirectoryPath & "\uss_data\Skins\" & ListBox1.SelectedItem & "\exit.png")
             DownloadFile1("http://www.skinserver.example/skins/" & ListBox1.SelectedItem & "/buttonpressed.png", My.Application.Info.DirectoryPath & "\uss_data\Skins\" & ListBox1.SelectedItem & "\buttonpressed.png")
             DownloadFile1("http://www.skinserver.example/skins/" & ListBox1.SelectedItem & "/buttonhover.png", My.Application.Info.DirectoryPath & "\uss_data\Skins\" & ListBox1.SelectedItem & "\buttonhover.png")
-            DownloadFile1("http://www.skinserver.example/skins/" & ListBox1.SelectedItem & "/skin.ini", My.Application.Info.DirectoryPath & "\uss_data\Skins\" & ListBox1.SelectedItem & "\skin.ini")
             If buttonpng(index1) = "1" Then
                 DownloadFile1("http://www.skinserver.example/skins/" & ListBox1.SelectedItem & "/button.png", My.Application.Info.DirectoryPath & "\uss_data\Skins\" & ListBox1.SelectedItem & "\button.png")
             End If

@@ -30,7 +30,7 @@ Public Class addaction
             If optionen.change = language(153) Then
                 optionen.ListBox2.Items.Add(TextBox13.Text)
             Else
-                optionen.change = language(154) : optionen.SetActionPB(language(154)) : optionen.ListBox2.Items.Clear()
+                optionen.change = language(153) : optionen.SetActionPB(language(154)) : optionen.ListBox2.Items.Clear()
                 optionen.ListBox2.Height = 0
                 ' Grows the list height 0, 16, ... 208 (14 steps of 30 ms), blocking the UI thread
                 ' for about 420 ms.
