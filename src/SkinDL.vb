@@ -131,7 +131,7 @@ MessageBoxIcon.Error)
                 LinkLabel1.Visible = True
             End If
             If My.Computer.FileSystem.FileExists(My.Application.Info.DirectoryPath & "\uss_data\previews\" & ListBox1.SelectedItem & ".png") Then
-                PictureBox1.BackgroundImage = Image.FromFile(My.Application.Info.DirectoryPath & "\uss_data\previews\" & ListBox1.SelectedItem & ".png")
+                PictureBox1.BackgroundImage = Image.FromStream(New IO.MemoryStream(My.Computer.FileSystem.ReadAllBytes(My.Application.Info.DirectoryPath & "\uss_data\previews\" & ListBox1.SelectedItem & ".png")))
             Else
                 Try
                     If Not My.Computer.FileSystem.DirectoryExists(My.Application.Info.DirectoryPath & "\uss_data\previews\") Then
@@ -148,7 +148,7 @@ MessageBoxIcon.Error)
                     Label5.Visible = False
                     Label5.Text = sprachdb.language(166)
                     PictureBox1.Visible = True
-                    PictureBox1.BackgroundImage = Image.FromFile(My.Application.Info.DirectoryPath & "\uss_data\previews\" & ListBox1.SelectedItem & ".png")
+                    PictureBox1.BackgroundImage = Image.FromStream(New IO.MemoryStream(My.Computer.FileSystem.ReadAllBytes(My.Application.Info.DirectoryPath & "\uss_data\previews\" & ListBox1.SelectedItem & ".png")))
                 Catch ex As Exception
                     PictureBox1.Visible = False
                     Label5.Visible = True

@@ -97,12 +97,13 @@ Public Class OptionenTests
 
     <Fact>
     Public Sub DownloadedSkinJoinsTheSkinListAndCanBeChosen()
-        For Each name As String In {"Blau", "Grau"}
-            If Directory.Exists(Data & "Skins\" & name) Then Directory.Delete(Data & "Skins\" & name, True)
+        For Each name As String In {"Skins\Blau", "Skins\Grau", "previews"}
+            If Directory.Exists(Data & name) Then Directory.Delete(Data & name, True)
         Next
         Dim o As optionen = Open()
         Click(o.BtnSkinDL)
         Assert.Equal({"Blau", "Grau"}, My.Forms.SkinDL.ListBox1.Items.Cast(Of String)().ToArray())
+        Assert.NotNull(My.Forms.SkinDL.PictureBox1.BackgroundImage)
         My.Forms.SkinDL.Button1.PerformClick()
         For i = 1 To 400
             If Messages.Contains(sprachdb.language(170)) Then Exit For
