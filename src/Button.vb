@@ -171,10 +171,9 @@ Public Class Button
                 ' arrays must keep the same length, because one index addresses all of them.
                 ReDim Preserve Form1.names(Form1.names.Length - 2), Form1.descriptions(Form1.descriptions.Length - 2), Form1.symbols(Form1.symbols.Length - 2), Form1.category(Form1.category.Length - 2), Form1.startfiles(Form1.startfiles.Length - 2), Form1.arguments(Form1.arguments.Length - 2)
                 ReDim Preserve Form1.List1.names(Form1.List1.names.Length - 2), Form1.List1.descriptions(Form1.List1.descriptions.Length - 2), Form1.List1.category(Form1.List1.category.Length - 2), Form1.List1.startfiles(Form1.List1.startfiles.Length - 2), Form1.List1.arguments(Form1.List1.arguments.Length - 2)
-                ' Icon positions in both image lists follow the array index, so the icon at i goes
-                ' too.
+                ' Icon positions follow the array index, so the icon at i goes too. List1.ImageList1 is
+                ' this same list, so it is removed once.
                 Form1.ImageList1.Images.RemoveAt(i)
-                Form1.List1.ImageList1.Images.RemoveAt(i)
                 ' This must run after the ReDim, because it uses the new length. With 5 entries
                 ' the arrays shrink to 4, and the now duplicate "Programm 5" is removed.
                 INIAccess.INIDelete(My.Application.Info.DirectoryPath & "\uss_data\settings.ini", "Programm " & Form1.names.Length + 1)

@@ -1333,6 +1333,10 @@ Partial Public Class Form1
 
     Private Sub VistaButton4_Click(sender As Object, e As EventArgs) Handles VistaButton4.Click
         ending = "false"
+        add.names = names
+        add.category = category
+        add.startfiles = startfiles
+        add.arguments = arguments
         add.Show()
     End Sub
 

@@ -160,7 +160,7 @@ Public Class editlist
         bg.Close()
     End Sub
 
-    Private Sub OpenFileDialog1_FileOk(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs)
+    Private Sub OpenFileDialog1_FileOk(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles OpenFileDialog1.FileOk
         ' A file on the same drive as the program is stored drive-independent, because only the
         ' first two characters are compared and replaced. Example: program in E:\USB and file
         ' E:\Tools\a.exe gives "%DRIVE%\Tools\a.exe"; a file on D: keeps its full path. StartsWith

@@ -135,7 +135,7 @@ Public Class list
                                 einträge = einträge + 1
                                 If compact = False Then
                                     With btnArray(b)
-                                        btnArray(b).nummer = einträge
+                                        btnArray(b).nummer = einträge - 1
                                         Try
                                             btnArray(b).farbedescription = farbebeschreibung
                                         Catch ex1 As Exception

@@ -53,7 +53,9 @@ Public Class optionen
         skinsLaden()
         LBSkins.SelectedItem = skin
 
-        ' [Kategorien] holds one name a line without "=", up to the next section.
+        ' [Kategorien] holds one name a line without "=", up to the next section. addkategorie,
+        ' opened from add, may have filled the list of a window not shown yet.
+        LBKategorien.Items.Clear()
         Dim zeilen() As String = IO.File.ReadAllLines(ini)
         For i As Integer = Array.IndexOf(zeilen, "[Kategorien]") + 1 To zeilen.Length - 1
             If zeilen(i).StartsWith("[") Then Exit For

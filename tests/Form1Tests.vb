@@ -13,17 +13,7 @@ Public Class Form1Tests
     End Function
 
     Private Shared Function Open(ByVal settingsText As String) As Form1
-        Reset(settingsText, "Dokumente;\Dokumente;;;;;Icon:37" & vbLf & "Bücher;Category:Internet;;;;;Icon:3" & vbLf)
-        My.Forms.Form1.Show()
-        Application.DoEvents()
-        Return My.Forms.Form1
-    End Function
-
-    ''' <summary>
-    ''' Titles of the tiles List1 shows, top to bottom.
-    ''' </summary>
-    Private Shared Function Tiles(ByVal f As Form1) As String()
-        Return f.List1.Controls.OfType(Of Button)().OrderBy(Function(b) b.Top).Select(Function(b) b.title).ToArray()
+        Return ShowForm1(settingsText, "Dokumente;\Dokumente;;;;;Icon:37" & vbLf & "Bücher;Category:Internet;;;;;Icon:3" & vbLf)
     End Function
 
     <Fact>
@@ -40,36 +30,32 @@ Public Class Form1Tests
         ' exit.png (200, 60, 60) drawn at the skin's ExitImageLocation 352;10
         Assert.Equal(Color.FromArgb(255, 200, 60, 60).ToArgb(), CType(My.Forms.bg.BackgroundImage, Bitmap).GetPixel(355, 13).ToArgb())
         Assert.Equal({"Alle", "Büro", "Internet", "Sonstige"}, f.ComboBox1.Items.Cast(Of String)().ToArray())
-        Assert.Equal({"Zeta", "Alpha", "Mitte"}, Tiles(f))
+        Assert.Equal({"Zeta", "Alpha", "Mitte"}, Titles(f))
         Assert.Equal({"Dokumente", "Bücher"}, f.schaltflächen.Select(Function(b) b.Text).ToArray())
         Assert.Equal(New Point(241, 103), f.schaltflächen(1).Location)
         Assert.True(f.StartToolStripMenuItem.Enabled)
         Assert.Equal({"Zeta", "Alpha", "Mitte"}, f.StartToolStripMenuItem.DropDownItems.Cast(Of ToolStripItem)().Select(Function(t) t.Text).ToArray())
         Assert.Equal("Merken", f.AktionenToolStripMenuItem.DropDownItems(0).Text)
-        For i = 1 To 50
-            If File.Exists(marker) Then Exit For
-            Threading.Thread.Sleep(100)
-        Next
-        Assert.True(File.Exists(marker))
+        Assert.True(WaitFor(marker))
     End Sub
 
     <Fact>
     Public Sub CategoryBoxFiltersTiles()
         Dim f As Form1 = Open(Settings(""))
         f.ComboBox1.SelectedItem = "Büro"
-        Assert.Equal({"Zeta", "Mitte"}, Tiles(f))
+        Assert.Equal({"Zeta", "Mitte"}, Titles(f))
         f.ComboBox1.SelectedItem = "Internet"
-        Assert.Equal({"Alpha"}, Tiles(f))
+        Assert.Equal({"Alpha"}, Titles(f))
         f.ComboBox1.SelectedItem = "Alle"
-        Assert.Equal({"Zeta", "Alpha", "Mitte"}, Tiles(f))
+        Assert.Equal({"Zeta", "Alpha", "Mitte"}, Titles(f))
     End Sub
 
     <Fact>
     Public Sub SortingOnLoadAndFromTrayMenu()
         Dim f As Form1 = Open(Settings("Sorting=Name" & vbLf))
-        Assert.Equal({"Alpha", "Mitte", "Zeta"}, Tiles(f))
+        Assert.Equal({"Alpha", "Mitte", "Zeta"}, Titles(f))
         f.NachKategorieToolStripMenuItem.PerformClick()
-        Assert.Equal("Alpha", Tiles(f)(2))
+        Assert.Equal("Alpha", Titles(f)(2))
         Assert.Equal({"Büro", "Büro", "Internet"}, f.category)
     End Sub
 End Class

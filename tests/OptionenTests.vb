@@ -5,12 +5,10 @@ Imports System.IO
 ''' </summary>
 Public Class OptionenTests
     Private Shared Function Open(Optional ByVal entries As String = "[Programm 1]" & vbLf & "Name=Alt" & vbLf & "Kategorie=Büro" & vbLf & "Start=/bin/true" & vbLf) As optionen
-        Reset("[Einstellungen]" & vbLf & "Language=Deutsch" & vbLf & "Skin=Standard" & vbLf & "FirstRun=False" & vbLf &
+        ShowForm1("[Einstellungen]" & vbLf & "Language=Deutsch" & vbLf & "Skin=Standard" & vbLf & "FirstRun=False" & vbLf &
               "[Kategorien]" & vbLf & "Büro" & vbLf & entries &
               "[Aktion 1]" & vbLf & "Name=Anfang" & vbLf & "Nachfragen=No" & vbLf & "Pfad=/bin/nichtda" & vbLf & "Zeitpunkt=Start" & vbLf,
-              "Dokumente;\Dokumente;;;;;Icon:37" & vbLf)
-        My.Forms.Form1.Show()
-        My.Forms.Form1.OptionenToolStripMenuItem.PerformClick()
+              "Dokumente;\Dokumente;;;;;Icon:37" & vbLf).OptionenToolStripMenuItem.PerformClick()
         Application.DoEvents()
         Return My.Forms.optionen
     End Function

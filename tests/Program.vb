@@ -33,6 +33,38 @@ Module Program
     End Sub
 
     ''' <summary>
+    ''' Opens the main window on the given settings as the program does.
+    ''' </summary>
+    Friend Function ShowForm1(ByVal settings As String, Optional ByVal buttons As String = "") As Form1
+        Reset(settings, buttons)
+        My.Forms.Form1.Show()
+        Application.DoEvents()
+        Return My.Forms.Form1
+    End Function
+
+    ''' <summary>
+    ''' The tiles List1 shows, top to bottom, and their titles.
+    ''' </summary>
+    Friend Function Tiles(ByVal f As Form1) As Button()
+        Return f.List1.Controls.OfType(Of Button)().OrderBy(Function(b) b.Top).ToArray()
+    End Function
+
+    Friend Function Titles(ByVal f As Form1) As String()
+        Return Tiles(f).Select(Function(b) b.title).ToArray()
+    End Function
+
+    ''' <summary>
+    ''' Waits up to 5 s for a file that a started program writes.
+    ''' </summary>
+    Friend Function WaitFor(ByVal file As String) As Boolean
+        For i = 1 To 50
+            If IO.File.Exists(file) Then Return True
+            Threading.Thread.Sleep(100)
+        Next
+        Return False
+    End Function
+
+    ''' <summary>
     ''' Calls a handler or protected method by name, e.g. Invoke(form, "OnClick", EventArgs.Empty).
     ''' </summary>
     Friend Function Invoke(ByVal target As Object, ByVal name As String, ParamArray args() As Object) As Object
@@ -48,7 +80,7 @@ Module Program
         For Each f As Form In Application.OpenForms.Cast(Of Form).Where(Function(x) x.GetType().Name = "MessageBoxForm").ToList()
             Messages.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(f)))
             Dim buttons() As System.Windows.Forms.Button = CType(f.GetType().GetField("buttons", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(f), System.Windows.Forms.Button())
-            Dim pick As System.Windows.Forms.Button = buttons.FirstOrDefault(Function(b) b IsNot Nothing AndAlso b.DialogResult = Answer)
+            Dim pick As System.Windows.Forms.Button = buttons.FirstOrDefault(Function(b) b IsNot Nothing AndAlso b.Text.Replace("&", "") = Answer.ToString())
             If pick Is Nothing Then pick = buttons(0)
             pick.PerformClick()
         Next

@@ -9,19 +9,13 @@ Public Class StandInTests
     Private Shared ReadOnly Target As String = My.Application.Info.DirectoryPath & "\Ordner"
 
     Private Shared Function Open(ByVal settings As String) As Form1
-        Reset("[Einstellungen]" & vbLf & "Language=Deutsch" & vbLf & "FirstRun=False" & vbLf & settings, "Ordner;" & Target & ";;;;;Icon:37" & vbLf)
         File.Delete(Log)
-        My.Forms.Form1.Show()
-        Application.DoEvents()
-        Return My.Forms.Form1
+        Return ShowForm1("[Einstellungen]" & vbLf & "Language=Deutsch" & vbLf & "FirstRun=False" & vbLf & settings, "Ordner;" & Target & ";;;;;Icon:37" & vbLf)
     End Function
 
     Private Shared Function Logged() As String
-        For i = 1 To 50
-            If File.Exists(Log) Then Return File.ReadAllText(Log).Trim()
-            Threading.Thread.Sleep(100)
-        Next
-        Return ""
+        WaitFor(Log)
+        Return File.ReadAllText(Log).Trim()
     End Function
 
     <Fact>
