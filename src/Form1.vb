@@ -26,6 +26,10 @@ Partial Public Class Form1
     ''' hidden, 12 file manager, 13 file manager folder, 14 Explorer tree view, 17 tray window.
     ''' </summary>
     Friend einstellungen(17) As String
+    ''' <summary>
+    ''' The [Einstellungen] key of each index of einstellungen; 16 has none.
+    ''' </summary>
+    Friend Shared ReadOnly schlüssel() As String = {"UseCategories", "ShowDriveState", "ShowButtons", "CompactList", "AlwaysOnTop", "HideOnClick", "DriveStateView", "Sorting", "WaitForExit", "TrayClick", "AutoHide", "StartHidden", "FileManager", "FileManagerPath", "ExplorerTree", "HideOtherCategory", "", "TrayNotify"}
     Friend schaltflächen() As VistaButton
     Dim ziele() As String
     Friend ordner2(0) As String
@@ -91,11 +95,10 @@ Partial Public Class Form1
         If opening.opened = "true" Then splash.Show()
         sprachdb.loadDB(INIAccess.INIRead(ini, "Einstellungen", "Language", "Deutsch"))
 
-        ' einstellungen(i) holds keys(i) with defaults(i); index 16 has no key and stays empty.
-        Dim keys() As String = {"UseCategories", "ShowDriveState", "ShowButtons", "CompactList", "AlwaysOnTop", "HideOnClick", "DriveStateView", "Sorting", "WaitForExit", "TrayClick", "AutoHide", "StartHidden", "FileManager", "FileManagerPath", "ExplorerTree", "HideOtherCategory", "", "TrayNotify"}
+        ' einstellungen(i) holds schlüssel(i) with defaults(i); index 16 has no key and stays empty.
         Dim defaults() As String = {"Yes", "Yes", "Yes", "No", "No", "True", "Used", "None", "Yes", "No", "", "No", "Windows-Explorer", "", "No", "False", "", "True"}
         For i = 0 To 17
-            einstellungen(i) = INIAccess.INIRead(ini, "Einstellungen", keys(i), defaults(i))
+            einstellungen(i) = INIAccess.INIRead(ini, "Einstellungen", schlüssel(i), defaults(i))
         Next
 
         'Skin: Punkte "X;Y", Größen "W;H" und Farben "A;R;G;B" aus skin.ini

@@ -29,8 +29,6 @@ Public Class optionen
     Friend change As String
     Dim ini As String = My.Application.Info.DirectoryPath & "\uss_data\settings.ini"
     Dim sortierung() As String = {"None", "Name", "Category"}
-    ' Key of each einstellungen index in [Einstellungen]; 16 is unused.
-    Dim schlüssel() As String = {"UseCategories", "ShowDriveState", "ShowButtons", "CompactList", "AlwaysOnTop", "HideOnClick", "DriveStateView", "Sorting", "WaitForExit", "TrayClick", "AutoHide", "StartHidden", "FileManager", "FileManagerPath", "ExplorerTree", "HideOtherCategory", "", "TrayNotify"}
 
     Private Sub optionen_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.Text = language(4) & " - USB-Stick-Starter"
@@ -220,7 +218,7 @@ Public Class optionen
         Next
         If ComboBox1.SelectedIndex > -1 Then einstellungen(7) = sortierung(ComboBox1.SelectedIndex)
         For i As Integer = 0 To 17
-            If schlüssel(i) <> "" Then INIAccess.INIWrite(ini, "Einstellungen", schlüssel(i), einstellungen(i))
+            If Form1.schlüssel(i) <> "" Then INIAccess.INIWrite(ini, "Einstellungen", Form1.schlüssel(i), einstellungen(i))
         Next
         If LBSkins.SelectedIndex > -1 Then INIAccess.INIWrite(ini, "Einstellungen", "Skin", LBSkins.SelectedItem)
 
