@@ -44,6 +44,13 @@ Public Class StandInTests
     End Sub
 
     <Fact>
+    Public Sub LinkTileOpensTheBrowser()
+        Dim f As Form1 = Open("HideOnClick=False" & vbLf & "[Programm 1]" & vbLf & "Name=Web" & vbLf & "Start=http://127.0.0.1/seite" & vbLf)
+        Invoke(Tiles(f)(0), "OnClick", EventArgs.Empty)
+        Assert.Equal("xdg-open http://127.0.0.1/seite", Logged())
+    End Sub
+
+    <Fact>
     Public Sub EjectItemShowsTheNoticeAndStartsTheEjectTool()
         Dim f As Form1 = Open("")
         File.Copy(Environment.GetEnvironmentVariable("STUBS") & "/cmd/EjectUSB.exe", Data & "EjectUSB.exe", True)
