@@ -135,7 +135,7 @@ Public Class list
                                 einträge = einträge + 1
                                 If compact = False Then
                                     With btnArray(b)
-                                        btnArray(b).nummer = einträge - 1
+                                        btnArray(b).nummer = b
                                         Try
                                             btnArray(b).farbedescription = farbebeschreibung
                                         Catch ex1 As Exception
@@ -221,7 +221,7 @@ Public Class list
                                     With btnArray(b)
 
                                         btnArray(b).compact = True
-                                        btnArray(b).nummer = einträge - 1
+                                        btnArray(b).nummer = b
 
                                         Try
                                             btnArray(b).farbedescription = farbebeschreibung
@@ -309,7 +309,7 @@ Public Class list
                                 With btnArray(b)
 
                                     'nummer ändern
-                                    btnArray(b).nummer = einträge - 1
+                                    btnArray(b).nummer = b
 
                                     Try
                                         btnArray(b).farbedescription = farbebeschreibung
@@ -385,7 +385,7 @@ Public Class list
                                 With btnArray(b)
 
                                     'nummer ändern
-                                    btnArray(b).nummer = einträge - 1
+                                    btnArray(b).nummer = b
                                     btnArray(b).compact = True
                                     Try
                                         btnArray(b).farbedescription = farbebeschreibung
@@ -478,7 +478,7 @@ Public Class list
 
 
                                         'nummer ändern
-                                        btnArray(b).nummer = einträge - 1
+                                        btnArray(b).nummer = b
 
                                         Try
                                             btnArray(b).farbedescription = farbebeschreibung
@@ -556,7 +556,7 @@ Public Class list
                                     With btnArray(b)
 
                                         'nummer ändern
-                                        btnArray(b).nummer = einträge - 1
+                                        btnArray(b).nummer = b
                                         btnArray(b).compact = True
                                         Try
                                             btnArray(b).farbedescription = farbebeschreibung

@@ -9,13 +9,13 @@ Public Class MainWindowJobsTests
 
     ''' <summary>
     ''' Opens Form1 with the given [Einstellungen] lines, [Programm N] sections from "Name|Start|
-    ''' Parameter" and one exit action that touches the marker "exit".
+    ''' Parameter[|Kategorie]" (Büro) and one exit action that touches the marker "exit".
     ''' </summary>
     Private Shared Function Open(ByVal settings As String, ParamArray entries() As String) As Form1
         Dim ini As String = "[Einstellungen]" & vbLf & "Language=Deutsch" & vbLf & "FirstRun=False" & vbLf & settings & "[Kategorien]" & vbLf & "Büro" & vbLf
         For i = 0 To entries.Length - 1
             Dim e() As String = entries(i).Split("|"c)
-            ini &= "[Programm " & i + 1 & "]" & vbLf & "Name=" & e(0) & vbLf & "Kategorie=Büro" & vbLf & "Start=" & e(1) & vbLf & "Parameter=" & e(2) & vbLf
+            ini &= "[Programm " & i + 1 & "]" & vbLf & "Name=" & e(0) & vbLf & "Kategorie=" & If(e.Length > 3, e(3), "Büro") & vbLf & "Start=" & e(1) & vbLf & "Parameter=" & e(2) & vbLf
         Next
         ini &= "[Aktion 1]" & vbLf & "Name=Merken" & vbLf & "Nachfragen=No" & vbLf & "Pfad=/bin/touch" & vbLf & "Zeitpunkt=Exit" & vbLf & "Parameter=" & Dir & "/exit.txt" & vbLf
         Marker("exit")
@@ -105,10 +105,13 @@ Public Class MainWindowJobsTests
     Public Sub TileMenuRunsAsAdministrator()
         Directory.CreateDirectory(Dir & "/Programme")
         File.Copy("/bin/touch", Dir & "/Programme/touch", True)
-        Dim f As Form1 = Open("HideOnClick=False" & vbLf, "Prog|\touch|" & Marker("prog"), "Abs|/bin/touch|" & Marker("abs"))
+        Dim f As Form1 = Open("HideOnClick=False" & vbLf, "Andere|/bin/touch|" & Marker("andere") & "|Internet", "Prog|\touch|" & Marker("prog"), "Abs|/bin/touch|" & Marker("abs"))
+        ' With a category chosen, a tile's place differs from its entry's index.
+        f.ComboBox1.SelectedItem = "Büro"
         Tiles(f)(0).AlsAdministratorAusführenToolStripMenuItem.PerformClick()
         Assert.True(Made("prog"))
         Assert.False(File.Exists(Dir & "/abs.txt"))
+        Assert.False(File.Exists(Dir & "/andere.txt"))
     End Sub
 
     <Fact>
