@@ -145,16 +145,12 @@ Public Class Button
                 For count = i To Form1.names.Length - 2
                     INIAccess.INIWrite(My.Application.Info.DirectoryPath & "\uss_data\settings.ini", "Programm " & count + 1, "Name", Form1.names(count + 1))
                     INIAccess.INIWrite(My.Application.Info.DirectoryPath & "\uss_data\settings.ini", "Programm " & count + 1, "Beschreibung", Form1.descriptions(count + 1))
-                    If Form1.symbols(count) <> "" Then
-                        INIAccess.INIWrite(My.Application.Info.DirectoryPath & "\uss_data\settings.ini", "Programm " & count + 1, "Symbol", Form1.symbols(count + 1))
-                    End If
+                    INIAccess.INIWrite(My.Application.Info.DirectoryPath & "\uss_data\settings.ini", "Programm " & count + 1, "Symbol", Form1.symbols(count + 1))
                     ' The current drive is written back as %DRIVE%, so the file still works when
                     ' the drive letter changes.
                     INIAccess.INIWrite(My.Application.Info.DirectoryPath & "\uss_data\settings.ini", "Programm " & count + 1, "Start", Form1.startfiles(count + 1).Replace(Strings.Left(My.Application.Info.DirectoryPath, 2), "%DRIVE%"))
                     INIAccess.INIWrite(My.Application.Info.DirectoryPath & "\uss_data\settings.ini", "Programm " & count + 1, "Kategorie", Form1.category(count + 1).Replace(Strings.Left(My.Application.Info.DirectoryPath, 2), "%DRIVE%"))
-                    If Form1.arguments(count) <> "" Then
-                        INIAccess.INIWrite(My.Application.Info.DirectoryPath & "\uss_data\settings.ini", "Programm " & count + 1, "Parameter", Form1.arguments(count + 1))
-                    End If
+                    INIAccess.INIWrite(My.Application.Info.DirectoryPath & "\uss_data\settings.ini", "Programm " & count + 1, "Parameter", Form1.arguments(count + 1))
                     Form1.names(count) = Form1.names(count + 1)
                     Form1.descriptions(count) = Form1.descriptions(count + 1)
                     Form1.arguments(count) = Form1.arguments(count + 1)

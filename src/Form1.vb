@@ -984,7 +984,7 @@ Partial Public Class Form1
             ReDim Preserve x(i)
             x(i) = names(i)
         Next
-        ' A zero-size hidden ListView serves only as a sorter that moves all five columns of an
+        ' A zero-size hidden ListView serves only as a sorter that moves all six columns of an
         ' entry together. After sorting, the arrays are rewritten in place, so every form holding
         ' these same arrays sees the new order.
         Dim lvSort As ListView = New ListView
@@ -1001,6 +1001,7 @@ Partial Public Class Form1
         lvSort.Columns.Add("Kategorie")
         lvSort.Columns.Add("Start")
         lvSort.Columns.Add("Parameter")
+        lvSort.Columns.Add("Symbol")
 
 
         For j = 0 To names.Length - 1
@@ -1010,6 +1011,7 @@ Partial Public Class Form1
             lvitem.SubItems.Add(category(j))
             lvitem.SubItems.Add(startfiles(j))
             lvitem.SubItems.Add(arguments(j))
+            lvitem.SubItems.Add(symbols(j))
 
 
         Next
@@ -1030,6 +1032,7 @@ Partial Public Class Form1
             category(i) = lvSort.Items(i).SubItems(2).Text
             startfiles(i) = lvSort.Items(i).SubItems(3).Text
             arguments(i) = lvSort.Items(i).SubItems(4).Text
+            symbols(i) = lvSort.Items(i).SubItems(5).Text
 
         Next
 
@@ -1089,6 +1092,7 @@ Partial Public Class Form1
         lvSort.Columns.Add("Kategorie")
         lvSort.Columns.Add("Start")
         lvSort.Columns.Add("Parameter")
+        lvSort.Columns.Add("Symbol")
 
 
         For j = 0 To names.Length - 1
@@ -1098,6 +1102,7 @@ Partial Public Class Form1
             lvitem.SubItems.Add(category(j))
             lvitem.SubItems.Add(startfiles(j))
             lvitem.SubItems.Add(arguments(j))
+            lvitem.SubItems.Add(symbols(j))
 
 
         Next
@@ -1116,6 +1121,7 @@ Partial Public Class Form1
             category(i) = lvSort.Items(i).SubItems(2).Text
             startfiles(i) = lvSort.Items(i).SubItems(3).Text
             arguments(i) = lvSort.Items(i).SubItems(4).Text
+            symbols(i) = lvSort.Items(i).SubItems(5).Text
 
         Next
 

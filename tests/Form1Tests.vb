@@ -7,7 +7,7 @@ Public Class Form1Tests
     Private Shared Function Settings(ByVal extra As String) As String
         Return "[Einstellungen]" & vbLf & "Language=Deutsch" & vbLf & "Skin=Standard" & vbLf & "FirstRun=False" & vbLf & extra &
             "[Kategorien]" & vbLf & "Büro" & vbLf & "Internet" & vbLf &
-            "[Programm 1]" & vbLf & "Name=Zeta" & vbLf & "Kategorie=Büro" & vbLf & "Start=/bin/true" & vbLf &
+            "[Programm 1]" & vbLf & "Name=Zeta" & vbLf & "Kategorie=Büro" & vbLf & "Start=/bin/true" & vbLf & "Symbol=z.png" & vbLf &
             "[Programm 2]" & vbLf & "Name=Alpha" & vbLf & "Kategorie=Internet" & vbLf & "Start=http://127.0.0.1/" & vbLf &
             "[Programm 3]" & vbLf & "Name=Mitte" & vbLf & "Kategorie=Büro" & vbLf & "Start=/bin/false" & vbLf
     End Function
@@ -54,8 +54,10 @@ Public Class Form1Tests
     Public Sub SortingOnLoadAndFromTrayMenu()
         Dim f As Form1 = Open(Settings("Sorting=Name" & vbLf))
         Assert.Equal({"Alpha", "Mitte", "Zeta"}, Titles(f))
+        Assert.Equal({"", "", "z.png"}, f.symbols)
         f.NachKategorieToolStripMenuItem.PerformClick()
         Assert.Equal("Alpha", Titles(f)(2))
         Assert.Equal({"Büro", "Büro", "Internet"}, f.category)
+        Assert.Equal("z.png", f.symbols(Array.IndexOf(f.names, "Zeta")))
     End Sub
 End Class

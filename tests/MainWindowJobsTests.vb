@@ -9,13 +9,13 @@ Public Class MainWindowJobsTests
 
     ''' <summary>
     ''' Opens Form1 with the given [Einstellungen] lines, [Programm N] sections from "Name|Start|
-    ''' Parameter[|Kategorie]" (Büro) and one exit action that touches the marker "exit".
+    ''' Parameter[|Kategorie|Symbol]" (Büro) and one exit action that touches the marker "exit".
     ''' </summary>
     Private Shared Function Open(ByVal settings As String, ParamArray entries() As String) As Form1
         Dim ini As String = "[Einstellungen]" & vbLf & "Language=Deutsch" & vbLf & "FirstRun=False" & vbLf & settings & "[Kategorien]" & vbLf & "Büro" & vbLf
         For i = 0 To entries.Length - 1
             Dim e() As String = entries(i).Split("|"c)
-            ini &= "[Programm " & i + 1 & "]" & vbLf & "Name=" & e(0) & vbLf & "Kategorie=" & If(e.Length > 3, e(3), "Büro") & vbLf & "Start=" & e(1) & vbLf & "Parameter=" & e(2) & vbLf
+            ini &= "[Programm " & i + 1 & "]" & vbLf & "Name=" & e(0) & vbLf & "Kategorie=" & If(e.Length > 3, e(3), "Büro") & vbLf & "Start=" & e(1) & vbLf & "Parameter=" & e(2) & vbLf & If(e.Length > 4, "Symbol=" & e(4) & vbLf, "")
         Next
         ini &= "[Aktion 1]" & vbLf & "Name=Merken" & vbLf & "Nachfragen=No" & vbLf & "Pfad=/bin/touch" & vbLf & "Zeitpunkt=Exit" & vbLf & "Parameter=" & Dir & "/exit.txt" & vbLf
         Marker("exit")
@@ -91,11 +91,13 @@ Public Class MainWindowJobsTests
 
     <Fact>
     Public Sub TileMenuDeletesEntryAfterYes()
-        Dim f As Form1 = Open("", "A|/bin/true|", "B|/bin/false|", "C|/bin/true|")
+        Dim f As Form1 = Open("", "A|/bin/true|", "B|/bin/false|", "C|/bin/true|m1|Büro|blue.png")
         Answer = DialogResult.Yes
         Tiles(f)(1).LöschenToolStripMenuItem.PerformClick()
         Assert.Equal({sprachdb.language(163).Replace("%p", "B").Replace("%n", vbNewLine)}, Messages)
         Assert.Equal("C", INIAccess.INIRead(Data & "settings.ini", "Programm 2", "Name"))
+        ' C moves to section 2 with its own Parameter and Symbol, though B had none.
+        Assert.Equal({"m1", "blue.png"}, {INIAccess.INIRead(Data & "settings.ini", "Programm 2", "Parameter"), INIAccess.INIRead(Data & "settings.ini", "Programm 2", "Symbol")})
         Assert.Equal("", INIAccess.INIRead(Data & "settings.ini", "Programm 3", "Name"))
         Assert.Equal({"A", "C"}, Tiles(f).Select(Function(b) b.title).ToArray())
         Assert.NotNull(Tiles(f)(1).image)
