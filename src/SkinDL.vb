@@ -132,6 +132,8 @@ MessageBoxIcon.Error)
             End If
             If My.Computer.FileSystem.FileExists(My.Application.Info.DirectoryPath & "\uss_data\previews\" & ListBox1.SelectedItem & ".png") Then
                 PictureBox1.BackgroundImage = Image.FromStream(New IO.MemoryStream(My.Computer.FileSystem.ReadAllBytes(My.Application.Info.DirectoryPath & "\uss_data\previews\" & ListBox1.SelectedItem & ".png")))
+                PictureBox1.Visible = True
+                Label5.Visible = False
             Else
                 Try
                     If Not My.Computer.FileSystem.DirectoryExists(My.Application.Info.DirectoryPath & "\uss_data\previews\") Then

@@ -94,7 +94,7 @@ Public Class addkategorie
     End Sub
 
     Private Sub TextBox1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox1.KeyDown
-        If e.KeyCode = Keys.Return Then
+        If e.KeyCode = Keys.Return And Button1.Enabled Then
             apply()
         End If
     End Sub

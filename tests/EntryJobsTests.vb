@@ -42,6 +42,10 @@ Public Class EntryJobsTests
         My.Forms.addkategorie.TextBox1.Text = "Büro"
         My.Forms.addkategorie.Button1.PerformClick()
         Assert.Equal(language(148), Messages.Last())
+        ' Enter on an empty name adds nothing, as OK is disabled.
+        My.Forms.addkategorie.TextBox1.Text = ""
+        Invoke(My.Forms.addkategorie.TextBox1, "OnKeyDown", New KeyEventArgs(Keys.Return))
+        Assert.DoesNotContain("", IO.File.ReadAllLines(Data & "settings.ini"))
         My.Forms.addkategorie.TextBox1.Text = "Werkzeuge"
         My.Forms.addkategorie.Button1.PerformClick()
         Assert.Equal("Werkzeuge", a.ComboBox1.Text)

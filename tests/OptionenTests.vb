@@ -102,12 +102,16 @@ Public Class OptionenTests
         Click(o.BtnSkinDL)
         Assert.Equal({"Blau", "Grau"}, My.Forms.SkinDL.ListBox1.Items.Cast(Of String)().ToArray())
         Assert.NotNull(My.Forms.SkinDL.PictureBox1.BackgroundImage)
+        ' Grau's preview is fetched now, so it is on disk when Grau is chosen after the download.
+        My.Forms.SkinDL.ListBox1.SelectedItem = "Grau"
+        My.Forms.SkinDL.ListBox1.SelectedItem = "Blau"
         My.Forms.SkinDL.Button1.PerformClick()
         For i = 1 To 400
             If Messages.Contains(sprachdb.language(170)) Then Exit For
             Application.DoEvents()
             Threading.Thread.Sleep(50)
         Next
+        Assert.True(My.Forms.SkinDL.PictureBox1.Visible)
         My.Forms.SkinDL.Close()
         Assert.Contains("Blau", o.LBSkins.Items.Cast(Of String)())
         o.LBSkins.SelectedItem = "Blau"
