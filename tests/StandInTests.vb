@@ -6,7 +6,7 @@ Imports System.IO
 ''' </summary>
 Public Class StandInTests
     Private Shared ReadOnly Log As String = Environment.GetEnvironmentVariable("STUB_LOG")
-    Private Shared ReadOnly Target As String = My.Application.Info.DirectoryPath & "\Ordner"
+    Private Shared ReadOnly Target As String = My.Application.Info.DirectoryPath & "\ablage"
 
     Private Shared Function Open(ByVal settings As String) As Form1
         File.Delete(Log)
@@ -24,7 +24,12 @@ Public Class StandInTests
         f.ContextMenuStrip1.Show()
         f.ZeigenVersteckenToolStripMenuItem.PerformClick()
         Assert.False(f.Visible)
-        Invoke(f, "WndProc", Message.Create(f.Handle, Form1.WM_HOTKEY, New IntPtr(9), IntPtr.Zero))
+        Process.Start("xdotool", "key alt+z").WaitForExit()
+        For i = 1 To 50
+            Application.DoEvents()
+            If f.Visible Then Exit For
+            Threading.Thread.Sleep(100)
+        Next
         Assert.True(f.Visible)
         Assert.Equal("true", f.angezeigt)
     End Sub
