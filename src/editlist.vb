@@ -314,8 +314,6 @@ Public Class editlist
             TextBox5.ForeColor = Color.Gray
             TextBox5.Text() = "(" & sprachdb.language(162) & ")"
         End If
-        ' Focus leaves the field so that the next visit raises Enter again and reopens the picker.
-        NewButton1.Select()
     End Sub
 
     Private Sub TextBox5_Leave_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox5.Leave

@@ -97,6 +97,9 @@ Public Class EntryJobsTests
 
         Pick(e.OpenFileDialog1, "/bin/sh")
         Assert.Equal("/bin/sh", e.TextBox3.Text)
+        ' A click into the Symbol box opens the picker once.
+        Invoke(e.TextBox5, "WndProc", Message.Create(e.TextBox5.Handle, &H201, New IntPtr(1), IntPtr.Zero))
+        Assert.Equal({language(161), language(204)}, Messages)
         e.TextBox1.Text = "Neu"
         e.NewButton1.PerformClick()
         Dim f As Form1 = My.Forms.Form1

@@ -9,8 +9,9 @@ Module Program
     Friend ReadOnly Data As String = My.Application.Info.DirectoryPath & "\uss_data\"
 
     ''' <summary>
-    ''' Texts of the message boxes shown since the last Reset; each is answered with Answer (or
-    ''' its first button) as soon as it shows.
+    ''' Texts of the message boxes and titles of the file pickers shown since the last Reset; each
+    ''' box is answered with Answer (or its first button), each picker with Cancel, as soon as it
+    ''' shows.
     ''' </summary>
     Friend Messages As New List(Of String)
     Friend Answer As DialogResult = DialogResult.OK
@@ -83,6 +84,10 @@ Module Program
             Dim pick As System.Windows.Forms.Button = buttons.FirstOrDefault(Function(b) b IsNot Nothing AndAlso b.Text.Replace("&", "") = Answer.ToString())
             If pick Is Nothing Then pick = buttons(0)
             pick.PerformClick()
+        Next
+        For Each f As Form In Application.OpenForms.Cast(Of Form).Where(Function(x) x.GetType().Name = "DialogForm").ToList()
+            Messages.Add(f.Text)
+            f.DialogResult = DialogResult.Cancel
         Next
     End Sub
 End Module
