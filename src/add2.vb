@@ -92,7 +92,7 @@ With optionen
         End If
     End Sub
 
-    Private Sub ComboBox1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub ComboBox1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ComboBox1.KeyDown
         If e.KeyCode = Keys.Enter Then
             apply()
         Else
@@ -102,7 +102,7 @@ With optionen
 
     End Sub
 
-    Private Sub ComboBox1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub ComboBox1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles ComboBox1.KeyPress
         e.Handled = True
     End Sub
 
@@ -132,17 +132,17 @@ With optionen
         End Try
     End Sub
 
-    Private Sub TextBox1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub TextBox1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox1.KeyDown
         If e.KeyCode = Keys.Enter Then apply()
 
     End Sub
 
-    Private Sub TextBox2_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub TextBox2_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox2.KeyDown
         If e.KeyCode = Keys.Enter Then apply()
 
     End Sub
 
-    Private Sub TextBox3_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub TextBox3_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox3.KeyDown
         If e.KeyCode = Keys.Enter Then apply()
 
     End Sub
@@ -150,13 +150,13 @@ With optionen
     ''' <summary>
     ''' Entering clears the box, placeholder or not, and switches to normal colours.
     ''' </summary>
-    Private Sub TextBox4_Enter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub TextBox4_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox4.Enter
         TextBox4.Text = ""
         TextBox4.ForeColor = Color.Black
         TextBox4.BackColor = Color.White
     End Sub
 
-    Private Sub TextBox4_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub TextBox4_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox4.KeyDown
         If e.KeyCode = Keys.Enter Then apply()
 
     End Sub
@@ -164,7 +164,7 @@ With optionen
     ''' <summary>
     ''' An empty box gets the placeholder back, which apply() treats as no parameters.
     ''' </summary>
-    Private Sub TextBox4_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub TextBox4_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox4.Leave
         If TextBox4.Text = "" Then
             TextBox4.BackColor = Color.Gainsboro
             TextBox4.ForeColor = Color.Gray
@@ -184,7 +184,7 @@ With optionen
     ''' Entering the symbol box opens the picker at once; a picked image is previewed and its path
     ''' stored like the program path.
     ''' </summary>
-    Private Sub TextBox5_Enter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub TextBox5_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox5.Enter
         TextBox5.Text = ""
         TextBox5.ForeColor = Color.Black
         TextBox5.BackColor = Color.White
@@ -219,7 +219,7 @@ With optionen
         End If
     End Sub
 
-    Private Sub TextBox5_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub TextBox5_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox5.Leave
         If TextBox5.Text = "" Then
             TextBox5.BackColor = Color.Gainsboro
             TextBox5.ForeColor = Color.Gray

@@ -101,7 +101,7 @@ Public Class EntryJobsTests
         Invoke(e.TextBox5, "WndProc", Message.Create(e.TextBox5.Handle, &H201, New IntPtr(1), IntPtr.Zero))
         Assert.Equal({language(161), language(204)}, Messages)
         e.TextBox1.Text = "Neu"
-        e.NewButton1.PerformClick()
+        Invoke(e.TextBox1, "OnKeyDown", New KeyEventArgs(Keys.Enter))
         Dim f As Form1 = My.Forms.Form1
         Assert.Equal({"Zeta", "Neu"}, Titles(f))
         Assert.Equal("/bin/sh", f.startfiles(1))

@@ -37,7 +37,9 @@ Public Class OptionenTests
         My.Forms.add2.TextBox1.Text = "Neu"
         My.Forms.add2.ComboBox1.SelectedItem = "Spiele"
         My.Forms.add2.TextBox3.Text = "/bin/true"
-        My.Forms.add2.NewButton1.PerformClick()
+        Invoke(My.Forms.add2.TextBox4, "OnEnter", EventArgs.Empty)
+        My.Forms.add2.TextBox4.AppendText("-eins")
+        Invoke(My.Forms.add2.TextBox4, "OnKeyDown", New KeyEventArgs(Keys.Enter))
 
         Click(o.BtnAktion)
         My.Forms.addaction.TextBox13.Text = "Sicherung"
@@ -65,7 +67,7 @@ Public Class OptionenTests
         Assert.Equal("Zweit", f.skin)
         Assert.Equal({"Alle", "Büro", "Spiele", "Sonstige"}, f.ComboBox1.Items.Cast(Of String)().ToArray())
         Assert.Equal({"Alt", "Neu"}, f.names)
-        Assert.Equal("Spiele", f.category(1))
+        Assert.Equal({"Spiele", "-eins"}, {f.category(1), f.arguments(1)})
         Assert.Equal({"Anfang", "Sicherung"}, {f.action(1), f.action(2)})
         Assert.Equal(sprachdb.language(154), f.action3(2))
         Assert.Equal({"Dokumente;\Dokumente;;;;;Icon:5"}, f.ordner2)
