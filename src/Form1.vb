@@ -457,8 +457,9 @@ Partial Public Class Form1
             proc.StartInfo.Arguments = test
         End If
         proc.Start()
-        ' einstellungen(5) "True" hides the launcher after every start.
-        If einstellungen(5) = "True" Then
+        ' einstellungen(5) "True" hides the launcher after a start by the user, not after the
+        ' start and exit actions (nowait True).
+        If einstellungen(5) = "True" And nowait = False Then
             Me.Hide()
             bg.Hide()
             Me.angezeigt = "false"
@@ -474,6 +475,7 @@ Partial Public Class Form1
                 proc.WaitForExit()
                 bg.Show()
                 Me.Show()
+                angezeigt = "true"
                 ' Setting TopMost to True and back to False pulls both windows to the front once,
                 ' even when always-on-top (einstellungen(4)) is off.
                 bg.TopMost = True
@@ -774,6 +776,7 @@ Partial Public Class Form1
         ' back.
         If einstellungen(11) = "Yes" Then
             Me.Hide()
+            bg.Hide()
         Else
             bg.BringToFront()
             Me.BringToFront()
@@ -845,6 +848,7 @@ Partial Public Class Form1
                         add.category = category
                         add.startfiles = startfiles
                         add.arguments = arguments
+                        ending = "false"
                         ' add is a single form, so each dropped file overwrites its text boxes.
                         ' With several files, the values of the last one remain.
                         add.Show()
@@ -867,6 +871,7 @@ Partial Public Class Form1
                         add.category = category
                         add.startfiles = startfiles
                         add.arguments = arguments
+                        ending = "false"
                         add.Show()
                     End If
                 Next
@@ -1250,6 +1255,7 @@ Partial Public Class Form1
         ' this on or off: empty or "0" disables it.
         Me.Hide()
         bg.Hide()
+        angezeigt = "false"
         Timer4.Stop()
     End Sub
 

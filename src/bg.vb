@@ -328,6 +328,7 @@ Public Class bg
                         add.names = Form1.names
                         add.category = Form1.category
                         add.startfiles = Form1.startfiles
+                        Form1.ending = "false"
                         add.Show()
                         add.BringToFront()
                         add.TextBox1.Select()
@@ -352,6 +353,7 @@ Public Class bg
                         add.names = Form1.names
                         add.category = Form1.category
                         add.startfiles = Form1.startfiles
+                        Form1.ending = "false"
                         add.Show()
                         add.BringToFront()
                         add.TextBox1.Select()

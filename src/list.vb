@@ -750,6 +750,7 @@ Public Class list
             If install.HasExited Then
                 My.Forms.bg.Show()
                 Form1.Show()
+                Form1.angezeigt = "true"
                 ' Setting TopMost brings both windows to the front. With setting 4 set to "No" it
                 ' is cleared again, so they do not stay above other windows.
                 My.Forms.bg.TopMost = True

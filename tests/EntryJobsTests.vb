@@ -75,6 +75,8 @@ Public Class EntryJobsTests
 
         Invoke(My.Forms.bg, "OnDragDrop", drop)
         Assert.Equal({"Werkzeug.txt", file, "%DRIVE%"}, added())
+        ' Neither drop was an exit, which saves the position.
+        Assert.Equal("", INIAccess.INIRead(Data & "settings.ini", "Einstellungen", "LastWindowPosition"))
         My.Forms.add.NewButton2.PerformClick()
 
         My.Forms.Form1.VistaButton4.PerformClick()

@@ -20,7 +20,7 @@ Public Class Form1Tests
     Public Sub NormalStartShowsFaceTilesButtonsTrayMenuAndRunsStartAction()
         Dim marker As String = My.Application.Info.DirectoryPath & "/aktion.txt"
         File.Delete(marker)
-        Dim f As Form1 = Open(Settings("HideOnClick=False" & vbLf & "LastWindowPosition=10;20" & vbLf & "LastScreenResolution=" & BildschirmBreite() & ";" & Screen.PrimaryScreen.Bounds.Height & vbLf) &
+        Dim f As Form1 = Open(Settings("LastWindowPosition=10;20" & vbLf & "LastScreenResolution=" & BildschirmBreite() & ";" & Screen.PrimaryScreen.Bounds.Height & vbLf) &
             "[Aktion 1]" & vbLf & "Name=Merken" & vbLf & "Nachfragen=No" & vbLf & "Pfad=/bin/touch" & vbLf & "Zeitpunkt=Start" & vbLf & "Parameter=" & marker & vbLf)
 
         Assert.Equal(New Point(10, 20), f.Location)
@@ -37,6 +37,15 @@ Public Class Form1Tests
         Assert.Equal({"Zeta", "Alpha", "Mitte"}, f.StartToolStripMenuItem.DropDownItems.Cast(Of ToolStripItem)().Select(Function(t) t.Text).ToArray())
         Assert.Equal("Merken", f.AktionenToolStripMenuItem.DropDownItems(0).Text)
         Assert.True(WaitFor(marker))
+        ' HideOnClick (True by default) hides only after a start by the user.
+        Assert.True(f.Visible)
+    End Sub
+
+    <Fact>
+    Public Sub HiddenStartHidesTheFaceToo()
+        Dim f As Form1 = Open(Settings("StartHidden=Yes" & vbLf))
+        Assert.False(f.Visible)
+        Assert.False(My.Forms.bg.Visible)
     End Sub
 
     <Fact>

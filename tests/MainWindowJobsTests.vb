@@ -141,6 +141,27 @@ Public Class MainWindowJobsTests
     End Sub
 
     <Fact>
+    Public Sub TrayItemTextFollowsAutoHideAndTheShowAfterWaitForExit()
+        Dim f As Form1 = Open("AutoHide=1" & vbLf, "Schlafen|/bin/sleep|1")
+        Dim item = Function()
+                       f.ContextMenuStrip1.Show()
+                       f.ContextMenuStrip1.Close()
+                       Return f.ZeigenVersteckenToolStripMenuItem.Text
+                   End Function
+        Invoke(f.Timer4, "OnTick", EventArgs.Empty)
+        Assert.Equal(language(116), item())
+        Invoke(Tiles(f)(0), "OnClick", EventArgs.Empty)
+        For i = 1 To 50
+            If f.Visible Then Exit For
+            Threading.Thread.Sleep(100)
+            Application.DoEvents()
+        Next
+        Assert.Equal(language(117), item())
+        f.StartToolStripMenuItem.DropDownItems(0).PerformClick()
+        Assert.Equal(language(117), item())
+    End Sub
+
+    <Fact>
     Public Sub KeysAreSwallowedAndMoveNothing()
         Dim f As Form1 = Open("", "A|/bin/true|", "B|/bin/true|")
         Dim selected As Single = f.List1.btnselected
