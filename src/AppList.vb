@@ -7,7 +7,7 @@ Imports System.IO
 Public Class AppList
 
     ''' <summary>
-    ''' Bounds of 100 give slots 0 to 100, so at most 101 rows can be loaded; all four arrays share
+    ''' Bounds of 100 give slots 0 to 100; LoadItems grows them for more rows. All four arrays share
     ''' one index per row.
     ''' </summary>
     Dim panel1(100) As Panel
@@ -17,7 +17,7 @@ Public Class AppList
     Dim einträge As Single = 0
 
     Private Sub LoadItems(ByVal kategorie As String)
-        Using reader As StreamReader = New StreamReader("D:\Daten\Visual Studio 2005\Projects\Buttons\Buttons\bin\Debug\AppList.uss")
+        Using reader As StreamReader = New StreamReader(My.Application.Info.DirectoryPath & "\uss_data\AppList.uss")
 
             ' Seeded non-empty so the first While check passes.
             Dim Items As Object = "test"
@@ -27,9 +27,10 @@ Public Class AppList
             While data11 <> ""
                 data11 = reader.ReadLine
                 If data11 = "" Then Exit While
-                ' Each line needs at least "name;description"; a field after the second is
+                ' A line without ";" gets an empty description; a field after the second is
                 ' ignored.
-                Items = data11.Split(";"c)
+                Items = (data11 & ";").Split(";"c)
+                If einträge > UBound(panel1) Then ReDim Preserve panel1(einträge), names(einträge), description(einträge), cb(einträge)
 
                 panel1(einträge) = New Panel
                 Me.Controls.Add(panel1(einträge))
@@ -93,8 +94,8 @@ Public Class AppList
         Next i
         If index > -1 AndAlso index > -1 Then
             Try
-                ' names.Length is 101, so the reset stops with a swallowed exception at the first
-                ' unfilled slot; the highlight below still runs.
+                ' names.Length is at least 101, so the reset stops with a swallowed exception at the
+                ' first unfilled slot; the highlight below still runs.
                 For i As Integer = 0 To CInt(names.Length) - 1
                     panel1(i).BackColor = Color.White
                     names(i).ForeColor = Color.Black

@@ -3,10 +3,7 @@ Imports System.IO
 Public Class AppListTests
     <Fact>
     Public Sub RowsComeFromTheListFileAndTheClickedRowIsHighlighted()
-        ' Under MONO_IOMAP the list file's "D:\..." path lies in a folder "D:" of the current one.
-        Dim folder As String = Path.Combine(Environment.CurrentDirectory, "D:/Daten/Visual Studio 2005/Projects/Buttons/Buttons/bin/Debug")
-        Directory.CreateDirectory(folder)
-        File.WriteAllLines(folder & "/AppList.uss", {"Editor;Schreibt Texte", "Rechner;Rechnet"})
+        File.WriteAllLines(Data & "AppList.uss", {"Editor;Schreibt Texte", "Rechner;Rechnet"})
         Dim form As New Form
         Dim list As New AppList
         form.Controls.Add(list)
