@@ -60,7 +60,6 @@ Imports System.Drawing.Drawing2D
 #Region " IButtonControl Implementation "
 
     <ComponentModel.Browsable(True), _
-      ComponentModel.DefaultValue(""), _
       ComponentModel.DesignerSerializationVisibility(ComponentModel.DesignerSerializationVisibility.Visible)> _
     Public Overrides Property Text() As String
         Get
@@ -73,7 +72,7 @@ Imports System.Drawing.Drawing2D
         End Set
     End Property
 
-    <ComponentModel.DefaultValue(GetType(Color), "Black")> _
+    <ComponentModel.DefaultValue(GetType(Color), "Silver")> _
     Public Property BorderColor() As Color
         Get
             Return _bordercolor
@@ -84,7 +83,7 @@ Imports System.Drawing.Drawing2D
         End Set
     End Property
 
-    <ComponentModel.DefaultValue(GetType(Color), "10, 36, 106")> _
+    <ComponentModel.DefaultValue(GetType(Color), "Aqua")> _
     Public Property BorderColorFocus() As Color
         Get
             Return _bordercolorFocus
@@ -278,6 +277,8 @@ Imports System.Drawing.Drawing2D
         ' Validate runs before Click is raised, so the control that last had focus gets its
         ' validation before any Click handler runs.
         Me.ParentForm.Validate()
+        ' As with a Button, a DialogResult other than None goes to the form, so a dialog closes with it.
+        If _dialogResult <> DialogResult.None Then Me.ParentForm.DialogResult = _dialogResult
         keepDown = True
         ' e is Nothing when the click comes from PerformClick or the keyboard, so handlers must
         ' not rely on its contents.

@@ -32,7 +32,7 @@ Public Class VistaButton
     ' ------- Properties  -------------------------------------------------------------------
     ' -------------------------------------------------------------------------------------
 
-    <DefaultValue(""), DesignerSerializationVisibility(DesignerSerializationVisibility.Visible), Browsable(True)> _
+    <DesignerSerializationVisibility(DesignerSerializationVisibility.Visible), Browsable(True)> _
     Overrides Property Text() As String
         Get
             Return _text
@@ -46,7 +46,7 @@ Public Class VistaButton
         End Set
     End Property
 
-    <DefaultValue(GetType(Color), "Black")> _
+    <DefaultValue(GetType(Color), "Silver")> _
     Public Property BorderColor() As Color
         Get
             Return _bordercolor
@@ -57,7 +57,7 @@ Public Class VistaButton
         End Set
     End Property
 
-    <DefaultValue(GetType(Color), "10, 36, 106")> _
+    <DefaultValue(GetType(Color), "Aqua")> _
     Public Property BorderColorFocus() As Color
         Get
             Return _bordercolorFocus
@@ -296,6 +296,8 @@ Public Class VistaButton
     Private Sub clickHandler(ByVal sender As Object, ByVal e As System.EventArgs) Handles label.Click, picture.Click
         '' Validate containers on click
         Me.ParentForm.Validate()
+        ' As with a Button, a DialogResult other than None goes to the form, so a dialog closes with it.
+        If _dialogResult <> Windows.Forms.DialogResult.None Then Me.ParentForm.DialogResult = _dialogResult
         ' The flag makes the SetMouseLeave below skip the background reset once, so the pressed or
         ' hover picture stays until the next real leave.
         keepDown = True

@@ -88,6 +88,17 @@ Public Class EntryJobsTests
     End Sub
 
     <Fact>
+    Public Sub ANewButtonHandsItsDialogResultToTheDialog()
+        Dim dialog As New Form
+        Dim ok As New NewButton With {.DialogResult = DialogResult.OK}
+        dialog.Controls.Add(ok)
+        dialog.Show()
+        ok.PerformClick()
+        Assert.Equal(DialogResult.OK, dialog.DialogResult)
+        dialog.Dispose()
+    End Sub
+
+    <Fact>
     Public Sub TileMenuEditsTheEntryAndTheListShowsIt()
         Dim tile As Button = Open().List1.Controls.OfType(Of Button)().Single(Function(b) b.title = "Mitte")
         tile.BearbeitenToolStripMenuItem.PerformClick()
