@@ -30,7 +30,7 @@ Public Class Wallpaper
 
             ' Flags persist the wallpaper in the user profile and broadcast the change so it
             ' survives logoff and open windows update.
-            SystemParametersInfo(SPI_SETDESKWALLPAPER, 0, path, SPIF_UPDATEINIFILE Or SPIF_SENDWININICHANGE)
+            If SystemParametersInfo(SPI_SETDESKWALLPAPER, 0, path, SPIF_UPDATEINIFILE Or SPIF_SENDWININICHANGE) = 0 Then Throw New Exception("Das Wallpaper konnte nicht eingestellt werden.")
             Return "OK"
         Catch
             ' Err.Description carries the message of the exception thrown above, so callers
