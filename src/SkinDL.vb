@@ -64,7 +64,8 @@ Public Class SkinDL
                     pldsknwn = True
                 End If
             Next
-            If Not pldsknwn Then
+            ' A name from the server is offered only when it names a folder right under Skins.
+            If Not pldsknwn And IO.Path.GetFileName(IO.Path.GetFullPath(My.Application.Info.DirectoryPath & "\uss_data\Skins\" & loadskin)) = loadskin Then
                 ReDim Preserve names(allnames)
                 ReDim Preserve autor(allnames)
                 ReDim Preserve homepage(allnames)
@@ -180,6 +181,8 @@ MessageBoxIcon.Error)
 
     End Sub
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        ' With no skin chosen (after a refresh) the paths below would be the Skins folder itself.
+        If ListBox1.SelectedItem Is Nothing Then Exit Sub
         ProgressBar1.Visible = True
         Button1.Text = sprachdb.language(167)
         ProgressBar1.Value = 0
@@ -214,6 +217,7 @@ MessageBoxIcon.Error)
     Public WithEvents httpClient As Net.WebClient
     Public Sub DownloadFile1(ByVal sURL As String, ByVal sLocalFile As String)
         httpClient = New Net.WebClient
+        AddHandler httpClient.DownloadFileCompleted, Sub(s, e) CType(s, Net.WebClient).Dispose()
         Try
             httpClient.DownloadFileAsync(New Uri(sURL), sLocalFile)
         Catch ex As Exception
@@ -221,7 +225,12 @@ MessageBoxIcon.Error)
         End Try
     End Sub
     Public Sub httpClient_DownloadFileCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.AsyncCompletedEventArgs) Handles httpClient.DownloadFileCompleted
-        If My.Computer.FileSystem.FileExists(My.Application.Info.DirectoryPath & "\uss_data\Skins\" & ListBox1.SelectedItem & "\background.png") Then  ' Lädt die letzte Datei und schließt aufräumen
+        If e.Error IsNot Nothing Then ' A failed download: the skin goes, as in Button1_Click's catch
+            My.Computer.FileSystem.DeleteDirectory(My.Application.Info.DirectoryPath & "\uss_data\Skins\" & ListBox1.SelectedItem, FileIO.DeleteDirectoryOption.DeleteAllContents)
+            MessageBox.Show(e.Error.Message, sprachdb.language(135), MessageBoxButtons.OK, MessageBoxIcon.Error)
+            ProgressBar1.Visible = False
+            Button1.Text = sprachdb.language(203)
+        ElseIf My.Computer.FileSystem.FileExists(My.Application.Info.DirectoryPath & "\uss_data\Skins\" & ListBox1.SelectedItem & "\background.png") Then  ' Lädt die letzte Datei und schließt aufräumen
             MsgBox(sprachdb.language(170), MsgBoxStyle.Information)
             ProgressBar1.Visible = False
             Button1.Text = sprachdb.language(169)
@@ -297,6 +306,8 @@ MessageBoxIcon.Error)
         g.DrawString([Text], font1, brush1, 6, 27)
         PictureBox3.BackgroundImage = bm
         g.Dispose()
+        font1.Dispose()
+        brush1.Dispose()
     End Sub
 
 End Class

@@ -120,4 +120,12 @@ Public Class OptionenTests
         Click(o.BtnSpeichern)
         Assert.Equal("Blau", My.Forms.Form1.skin)
     End Sub
+
+    <Fact>
+    Public Sub DownloadWithNoSkinChosenAfterARefreshKeepsTheSkins()
+        Click(Open().BtnSkinDL)
+        Click(My.Forms.SkinDL.PictureBox2)
+        My.Forms.SkinDL.Button1.PerformClick()
+        Assert.True(Directory.Exists(Data & "Skins\Standard"))
+    End Sub
 End Class
