@@ -24,6 +24,8 @@ Public Class aktion
         ByVal nIconIndex As Integer _
     ) As IntPtr
 
+    Private Declare Function DestroyIcon Lib "user32.dll" (ByVal hIcon As IntPtr) As Boolean
+
     Private Const SHGFI_ICON As Integer = &H100
     Private Const SHGFI_SMALLICON As Integer = &H1
     Private Const SHGFI_LARGEICON As Integer = &H0
@@ -43,7 +45,7 @@ Public Class aktion
     Private nIndex As Object = 0
 
     ''' <summary>
-    ''' Returns the shell icon for any file, or Nothing if the call throws.
+    ''' Returns a copy of the shell icon for any file, or Nothing if the call throws.
     ''' </summary>
     Public Shared Function GetDefaultIcon(ByVal arg As String) As System.Drawing.Icon
 
@@ -62,7 +64,8 @@ Public Class aktion
                 arg, 0, info, Marshal.SizeOf(info), _
                 SHGFI_ICON)
 
-            ic = System.Drawing.Icon.FromHandle(info.hIcon)
+            ic = CType(System.Drawing.Icon.FromHandle(info.hIcon).Clone(), System.Drawing.Icon)
+            DestroyIcon(info.hIcon)
 
         Catch ex As Exception
             info.szDisplayName = New String(Chr(0), 260)
@@ -107,6 +110,7 @@ Public Class aktion
             If Not h = IntPtr.Zero And Not h = New IntPtr(1) Then
                 Dim ico As System.Drawing.Icon = System.Drawing.Icon.FromHandle(h)
                 PictureBox1.BackgroundImage = ico.ToBitmap
+                DestroyIcon(h)
             End If
         Else
             PictureBox1.BackgroundImage = GetDefaultIcon(str2).ToBitmap

@@ -3,7 +3,8 @@
    reads, and sends each press to the registered window (on Mono the hwnd is its X window) as a
    ClientMessage of type _SWF_PostMessageAtom, which Mono's X11 driver posts as WM_HOTKEY;
    UnregisterHotKey ends that for the window. With no display both only succeed. No mouse button is
-   reported down, and setting the wallpaper succeeds. */
+   reported down, setting the wallpaper succeeds, and DestroyIcon frees an icon of the shell32
+   stand-in (a libgdiplus image). */
 #include <X11/Xlib.h>
 #include <pthread.h>
 #include <stdlib.h>
@@ -86,3 +87,5 @@ int UnregisterHotKey(void *hwnd, int id)
 
 unsigned GetAsyncKeyState(int vkey) { return 0; }
 int SystemParametersInfoA(int action, int param, const char *value, int winini) { return 1; }
+int GdipDisposeImage(void *image);
+int DestroyIcon(void *icon) { return GdipDisposeImage(icon) == 0; }
