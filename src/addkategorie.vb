@@ -15,6 +15,12 @@ Public Class addkategorie
                 Exit Sub
             End If
         Next
+        ' add.ComboBox1 is empty when the options open this dialog: their list and the reserved
+        ' names are checked here too.
+        If optionen.LBKategorien.Items.Contains(TextBox1.Text) Or (TextBox1.Text = language(147)) Or (TextBox1.Text = language(3)) Then
+            MessageBox.Show(language(148), language(149), MessageBoxButtons.OK, MessageBoxIcon.Hand)
+            Exit Sub
+        End If
         ' Names holding "[", "]" or "=" are refused, since the copy below finds the section by a
         ' line starting with "[Kategorien".
         If (TextBox1.Text.Contains("[") Or TextBox1.Text.Contains("]") Or TextBox1.Text.Contains("=")) = True Then
@@ -47,11 +53,11 @@ Public Class addkategorie
                 ' Schreibe Kategorie
                 writer.WriteLine(TextBox1.Text)
                 ' Vorhandene Kategorien übernehmen
-                While Not cursor = ""
-                    ' Copying stops at the first empty line; at end of file ReadLine returns
-                    ' Nothing, which also compares equal to "".
+                While cursor IsNot Nothing
+                    ' The rest of the file is copied to its end, empty lines and later sections
+                    ' too; at end of file ReadLine returns Nothing.
                     cursor = reader.ReadLine()
-                    If cursor = "" Then
+                    If cursor Is Nothing Then
                         Exit While
                     End If
                     writer.WriteLine(cursor)
@@ -60,14 +66,18 @@ Public Class addkategorie
         End Using
 
         Try
-            ' settings.ini is replaced only after both Using blocks have closed the files; errors
-            ' on delete or rename are ignored.
+            ' settings.ini is replaced only after both Using blocks have closed the files; an error
+            ' on delete or rename is shown and ends here, so no list gets the name.
             My.Computer.FileSystem.DeleteFile(My.Application.Info.DirectoryPath & "\uss_data\settings.ini")
         Catch ex As Exception
+            MessageBox.Show(ex.Message, language(135), MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Exit Sub
         End Try
         Try
             My.Computer.FileSystem.RenameFile(My.Application.Info.DirectoryPath & "\uss_data\settings.tmp", "settings.ini")
         Catch ex As Exception
+            MessageBox.Show(ex.Message, language(135), MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Exit Sub
         End Try
         ' The open windows get the name in memory, so they match the file without reloading it.
         optionen.LBKategorien.Items.Add(TextBox1.Text)

@@ -62,6 +62,17 @@ Public Class EntryJobsTests
     End Sub
 
     <Fact>
+    Public Sub NewCategoryKeepsTheSectionsAfterAnEmptyLine()
+        ShowForm1("[Einstellungen]" & vbLf & "Language=Deutsch" & vbLf & "Skin=Standard" & vbLf & "FirstRun=False" & vbLf &
+                  "[Kategorien]" & vbLf & "Büro" & vbLf & vbLf & "[Programm 1]" & vbLf & "Name=Zeta" & vbLf).VistaButton4.PerformClick()
+        My.Forms.add.NewButton3.PerformClick()
+        My.Forms.addkategorie.TextBox1.Text = "Spiele"
+        My.Forms.addkategorie.Button1.PerformClick()
+        Assert.Equal("Zeta", INIAccess.INIRead(Data & "settings.ini", "Programm 1", "Name"))
+        My.Forms.optionen.Dispose()
+    End Sub
+
+    <Fact>
     Public Sub NewEntryButtonAndFilesDroppedOnTheListOrTheFaceOpenTheAddForm()
         Dim file As String = My.Application.Info.DirectoryPath & "\Werkzeug.txt"
         System.IO.File.WriteAllText(file, "")
