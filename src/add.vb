@@ -173,9 +173,8 @@ Public Class add
             End Try
 
         Else
-            ' Drops the last four characters and keeps the full path. Example: "C:\x\readme.txt"
-            ' becomes "C:\x\readme".
-            TextBox1.Text = Strings.Left(strFile, strFile.Length - 4)
+            ' The file name without its extension. Example: "C:\x\readme.txt" becomes "readme".
+            TextBox1.Text = IO.Path.GetFileNameWithoutExtension(strFile)
 
         End If
     End Sub
@@ -263,8 +262,11 @@ Public Class add
         If OpenFileDialog2.FileName <> "" Then
             If OpenFileDialog2.FileName.StartsWith(Strings.Left(My.Application.Info.DirectoryPath, 2)) Then
                 Try
-                    ' An image that fails to load leaves the previous preview unchanged.
+                    ' An image that fails to load leaves the previous preview unchanged; a replaced
+                    ' one is disposed, which frees its file.
+                    Dim alt As Image = PictureBox1.BackgroundImage
                     PictureBox1.BackgroundImage = Image.FromFile(OpenFileDialog2.FileName)
+                    If alt IsNot Nothing Then alt.Dispose()
                 Catch ex As Exception
                 End Try
 
@@ -277,7 +279,9 @@ Public Class add
                 End If
             Else
                 Try
+                    Dim alt As Image = PictureBox1.BackgroundImage
                     PictureBox1.BackgroundImage = Image.FromFile(OpenFileDialog2.FileName)
+                    If alt IsNot Nothing Then alt.Dispose()
                 Catch ex As Exception
                 End Try
                 TextBox5.Text = OpenFileDialog2.FileName

@@ -55,7 +55,7 @@ Partial Class add2
         '
         Me.OpenFileDialog2.DefaultExt = "png"
         Me.OpenFileDialog2.Filter = "Bilddateien|*.bmp;*.gif;*.jpg;*.ico;*.png"
-        Me.OpenFileDialog2.InitialDirectory = "My.Application.Info.DirectoryPath"
+        Me.OpenFileDialog2.InitialDirectory = My.Application.Info.DirectoryPath
         Me.OpenFileDialog2.Title = "Symbol wählen"
         '
         'PictureBox2
@@ -71,7 +71,7 @@ Partial Class add2
         '
         Me.OpenFileDialog3.DefaultExt = "png"
         Me.OpenFileDialog3.Filter = "Bilddateien|*.bmp;*.gif;*.jpg;*.ico;*.png"
-        Me.OpenFileDialog3.InitialDirectory = "My.Application.Info.DirectoryPath"
+        Me.OpenFileDialog3.InitialDirectory = My.Application.Info.DirectoryPath
         Me.OpenFileDialog3.Title = "Symbol wählen"
         '
         'Label7

@@ -49,11 +49,14 @@ With optionen
         .Enabled = True
         If .LBProgramme.Items.Count = 0 Then .BtnProgrammePrüfen.Enabled = False Else .BtnProgrammePrüfen.Enabled = True
         .Show()
-        ' The form is hidden rather than closed, so the fields are cleared for its next use.
+        ' The form is hidden rather than closed, so the fields, and the symbol picker's last file,
+        ' are cleared for its next use.
         TextBox1.Text = ""
         TextBox3.Text = ""
         TextBox2.Text = ""
         TextBox4.Text = ""
+        TextBox5.Text = ""
+        OpenFileDialog2.FileName = ""
     End With
         ' Hiding skips FormClosed; the settings window was already re-enabled and shown above.
         Me.Hide()
@@ -86,9 +89,8 @@ With optionen
 
             End Try
         Else
-            ' Drops the last four characters of the full path, e.g. "E:\docs\readme.txt" ->
-            ' "E:\docs\readme".
-            TextBox1.Text = Microsoft.VisualBasic.Left(strFilename, strFilename.Length - 4)
+            ' The file name without its extension, e.g. "E:\docs\readme.txt" -> "readme".
+            TextBox1.Text = IO.Path.GetFileNameWithoutExtension(strFilename)
         End If
     End Sub
 
@@ -192,7 +194,9 @@ With optionen
         If OpenFileDialog2.FileName <> "" Then
             If OpenFileDialog2.FileName.StartsWith(Microsoft.VisualBasic.Left(My.Application.Info.DirectoryPath, 2)) Then
                 Try
+                    Dim alt As Image = PictureBox1.BackgroundImage
                     PictureBox1.BackgroundImage = Bitmap.FromFile(OpenFileDialog2.FileName)
+                    If alt IsNot Nothing Then alt.Dispose()
                 Catch ex As Exception
 
                 End Try
@@ -203,7 +207,9 @@ With optionen
                 End If
             Else
                 Try
+                    Dim alt As Image = PictureBox1.BackgroundImage
                     PictureBox1.BackgroundImage = Bitmap.FromFile(OpenFileDialog2.FileName)
+                    If alt IsNot Nothing Then alt.Dispose()
                 Catch ex As Exception
 
                 End Try

@@ -58,7 +58,7 @@ Partial Class editlist
         '
         Me.OpenFileDialog2.DefaultExt = "png"
         Me.OpenFileDialog2.Filter = "Bilddateien|*.bmp;*.gif;*.jpg;*.ico;*.png"
-        Me.OpenFileDialog2.InitialDirectory = "My.Application.Info.DirectoryPath"
+        Me.OpenFileDialog2.InitialDirectory = My.Application.Info.DirectoryPath
         Me.OpenFileDialog2.Title = "Symbol wählen"
         '
         'Label7

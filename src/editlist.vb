@@ -82,7 +82,9 @@ Public Class editlist
             TextBox4.Text = ""
             TextBox5.Text = ""
         Catch ex As Exception
-
+            ' A failed write is shown and the dialog stays open with the user's edits.
+            MessageBox.Show(ex.Message, sprachdb.language(135), MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Exit Sub
         End Try
         Me.Close()
     End Sub
@@ -189,9 +191,8 @@ Public Class editlist
 
             End Try
         Else
-            ' This drops the last four characters of the full path, for example "E:\Docs\a.txt"
-            ' becomes "E:\Docs\a".
-            TextBox1.Text = Microsoft.VisualBasic.Left(uss, uss.Length - 4)
+            ' The file name without its extension, for example "E:\Docs\a.txt" becomes "a".
+            TextBox1.Text = IO.Path.GetFileNameWithoutExtension(uss)
         End If
 
 
@@ -289,7 +290,9 @@ Public Class editlist
         If OpenFileDialog2.FileName <> "" Then
             If OpenFileDialog2.FileName().StartsWith(Microsoft.VisualBasic.Left(My.Application.Info.DirectoryPath, 2)) Then
                 Try
+                    Dim alt As Image = PictureBox1.BackgroundImage
                     PictureBox1.BackgroundImage = Image.FromFile(OpenFileDialog2.FileName())
+                    If alt IsNot Nothing Then alt.Dispose()
                 Catch ex As Exception
 
                 End Try
@@ -301,7 +304,9 @@ Public Class editlist
                 End If
             Else
                 Try
+                    Dim alt As Image = PictureBox1.BackgroundImage
                     PictureBox1.BackgroundImage = Image.FromFile(OpenFileDialog2.FileName())
+                    If alt IsNot Nothing Then alt.Dispose()
                 Catch ex As Exception
 
                 End Try

@@ -36,7 +36,7 @@ Public Class EntryJobsTests
 
         Dim file As String = Path.Combine(My.Application.Info.DirectoryPath, "Werkzeug.txt")
         Pick(a.OpenFileDialog1, file)
-        Assert.Equal({file.Substring(0, file.Length - 4), "%DRIVE%" & file.Substring(2)}, {a.TextBox1.Text, a.TextBox3.Text})
+        Assert.Equal({"Werkzeug", "%DRIVE%" & file.Substring(2)}, {a.TextBox1.Text, a.TextBox3.Text})
 
         a.NewButton3.PerformClick()
         My.Forms.addkategorie.TextBox1.Text = "Büro"
