@@ -132,9 +132,9 @@ Public Class Button
                 If INIAccess.INIRead(My.Application.Info.DirectoryPath & "\uss_data\settings.ini", "Programm " & i + 1, "Beschreibung", "") <> Me.description Then
                     Continue For
                 End If
-                ' The stored %DRIVE% is replaced by the first two characters of the program folder
-                ' (for example "E:") before comparing.
-                If INIAccess.INIRead(My.Application.Info.DirectoryPath & "\uss_data\settings.ini", "Programm " & i + 1, "Parameter", "").Replace("%DRIVE%", Strings.Left(My.Application.Info.DirectoryPath, 2)) <> Me.argument Then
+                ' %DRIVE%, stored and in the tile's parameter, is replaced by the first two characters
+                ' of the program folder (for example "E:") before comparing.
+                If INIAccess.INIRead(My.Application.Info.DirectoryPath & "\uss_data\settings.ini", "Programm " & i + 1, "Parameter", "").Replace("%DRIVE%", Strings.Left(My.Application.Info.DirectoryPath, 2)) <> Strings.Replace(Me.argument, "%DRIVE%", Strings.Left(My.Application.Info.DirectoryPath, 2)) Then
                     Continue For
                 End If
                 If INIAccess.INIRead(My.Application.Info.DirectoryPath & "\uss_data\settings.ini", "Programm " & i + 1, "Start", "").Replace("%DRIVE%", Strings.Left(My.Application.Info.DirectoryPath, 2)) <> Me.start Then
@@ -173,6 +173,12 @@ Public Class Button
                 ' This must run after the ReDim, because it uses the new length. With 5 entries
                 ' the arrays shrink to 4, and the now duplicate "Programm 5" is removed.
                 INIAccess.INIDelete(My.Application.Info.DirectoryPath & "\uss_data\settings.ini", "Programm " & Form1.names.Length + 1)
+                ' With the last entry gone the arrays keep one element, as Form1 expects: an empty
+                ' names(0) means no entries.
+                If Form1.names.Length = 0 Then
+                    ReDim Form1.names(0), Form1.descriptions(0), Form1.symbols(0), Form1.category(0), Form1.startfiles(0), Form1.arguments(0)
+                    Form1.names(0) = ""
+                End If
                 ' Reloads the list for the current category. Whether einstellungen(3) is "Yes" is
                 ' passed on as the second argument.
                 If Form1.einstellungen(3) = "Yes" Then
@@ -180,6 +186,7 @@ Public Class Button
                 Else
                     Form1.List1.loaditems(Form1.ComboBox1.Text, False)
                 End If
+                Exit For
             Next
         End If
     End Sub
@@ -197,7 +204,7 @@ Public Class Button
             If INIAccess.INIRead(My.Application.Info.DirectoryPath & "\uss_data\settings.ini", "Programm " & i + 1, "Beschreibung", "") <> Me.description Then
                 Continue For
             End If
-            If INIAccess.INIRead(My.Application.Info.DirectoryPath & "\uss_data\settings.ini", "Programm " & i + 1, "Parameter", "").Replace("%DRIVE%", Strings.Left(My.Application.Info.DirectoryPath, 2)) <> Me.argument Then
+            If INIAccess.INIRead(My.Application.Info.DirectoryPath & "\uss_data\settings.ini", "Programm " & i + 1, "Parameter", "").Replace("%DRIVE%", Strings.Left(My.Application.Info.DirectoryPath, 2)) <> Strings.Replace(Me.argument, "%DRIVE%", Strings.Left(My.Application.Info.DirectoryPath, 2)) Then
                 Continue For
             End If
             If INIAccess.INIRead(My.Application.Info.DirectoryPath & "\uss_data\settings.ini", "Programm " & i + 1, "Start", "").Replace("%DRIVE%", Strings.Left(My.Application.Info.DirectoryPath, 2)) <> Me.start Then

@@ -9,7 +9,7 @@ Public Class EntryJobsTests
         Return ShowForm1("[Einstellungen]" & vbLf & "Language=Deutsch" & vbLf & "Skin=Standard" & vbLf & "FirstRun=False" & vbLf & extra &
               "[Kategorien]" & vbLf & "Büro" & vbLf &
               "[Programm 1]" & vbLf & "Name=Zeta" & vbLf & "Kategorie=Büro" & vbLf & "Start=/bin/true" & vbLf &
-              "[Programm 2]" & vbLf & "Name=Mitte" & vbLf & "Kategorie=Büro" & vbLf & "Start=/bin/false" & vbLf)
+              "[Programm 2]" & vbLf & "Name=Mitte" & vbLf & "Kategorie=Büro" & vbLf & "Start=/bin/false" & vbLf & "Parameter=%DRIVE%x" & vbLf)
     End Function
 
     ''' <summary>

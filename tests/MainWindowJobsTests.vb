@@ -104,6 +104,19 @@ Public Class MainWindowJobsTests
     End Sub
 
     <Fact>
+    Public Sub TileMenuDeletesOneOfTwoIdenticalEntriesAndTheLastEntry()
+        Dim f As Form1 = Open("", "A|/bin/true|%DRIVE%x", "B|/bin/false|", "A|/bin/true|%DRIVE%x")
+        Answer = DialogResult.Yes
+        Tiles(f)(0).LöschenToolStripMenuItem.PerformClick()
+        Assert.Equal({"B", "A"}, Titles(f))
+        Tiles(f)(0).LöschenToolStripMenuItem.PerformClick()
+        Tiles(f)(0).LöschenToolStripMenuItem.PerformClick()
+        Assert.Empty(Tiles(f))
+        ' With no entry left the tray menu still opens.
+        f.ContextMenuStrip1.Show()
+    End Sub
+
+    <Fact>
     Public Sub TileMenuRunsAsAdministrator()
         Directory.CreateDirectory(Dir & "/Programme")
         File.Copy("/bin/touch", Dir & "/Programme/touch", True)
