@@ -260,8 +260,8 @@ Public Class Button
     ''' stands.
     ''' </summary>
     Private Sub AlsAdministratorAusführenToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AlsAdministratorAusführenToolStripMenuItem.Click
-        Form1.List1.test = Form1.List1.arguments(nummer)
         Try
+            Form1.List1.test = Form1.List1.arguments(nummer)
             If Form1.List1.startfiles(nummer).StartsWith("\") Then
                 ' The first argument is the full path without the file name. For example,
                 ' "E:\X\Programme\App\a.exe" gives "E:\X\Programme\App\".
@@ -272,6 +272,7 @@ Public Class Button
                 Form1.List1.startProcess(Strings.Left(Path.GetFullPath(Form1.List1.startfiles(nummer)), Path.GetFullPath(Form1.List1.startfiles(nummer)).Length - Path.GetFileName(Form1.List1.startfiles(nummer)).Length), Form1.List1.startfiles(nummer), True)
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 End Class

@@ -697,6 +697,8 @@ Public Class list
 
 #Region "Button-Click Starter"
     Private Sub btnArray_Click(ByVal sender As Object, ByVal e As EventArgs)
+        ' A right click opens the tile's menu and starts nothing.
+        If TypeOf e Is MouseEventArgs AndAlso CType(e, MouseEventArgs).Button = MouseButtons.Right Then Exit Sub
         Dim j As Button = CType(sender, Button)
 
         Dim currentIndex As Integer = -1
@@ -711,9 +713,9 @@ Public Class list
         Next i
 
         If currentIndex > -1 Then
-            ' Must be set before startProcess, which reads test for the arguments.
-            test = arguments(currentIndex)
             Try
+                ' Must be set before startProcess, which reads test for the arguments.
+                test = arguments(currentIndex)
 
                 If startfiles(currentIndex).StartsWith("\") Then
 
@@ -733,7 +735,7 @@ Public Class list
                     startProcess(Strings.Left(System.IO.Path.GetFullPath(startfiles(currentIndex)), System.IO.Path.GetFullPath(startfiles(currentIndex)).Length - System.IO.Path.GetFileName(startfiles(currentIndex)).Length), startfiles(currentIndex))
                 End If
             Catch ex As Exception
-
+                MessageBox.Show(ex.Message)
             End Try
         End If
     End Sub

@@ -46,11 +46,17 @@ Public Class MainWindowJobsTests
         Assert.True(Made("abs"))
         Assert.True(Made("drive"))
         Assert.True(f.Visible)
+        ' A tile whose entry has no slot in List1.arguments, which loaditems allows, crashes nothing.
+        f.List1.arguments = {}
+        Invoke(Tiles(f)(0), "OnClick", EventArgs.Empty)
     End Sub
 
     <Fact>
     Public Sub TileStartHidesAndShowsAgainWhenTheProgramEnds()
         Dim f As Form1 = Open("", "Schlafen|/bin/sleep|1")
+        ' A right click opens the tile's menu and starts nothing.
+        Invoke(Tiles(f)(0), "OnClick", New MouseEventArgs(MouseButtons.Right, 1, 0, 0, 0))
+        Assert.True(f.Visible)
         Invoke(Tiles(f)(0), "OnClick", EventArgs.Empty)
         Assert.False(f.Visible)
         Assert.False(My.Forms.bg.Visible)
