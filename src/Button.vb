@@ -39,7 +39,7 @@ Public Class Button
     Friend Sub TextAnzeige(ByVal alpha As Integer, ByVal red As Integer, ByVal green As Integer, ByVal blue As Integer, ByVal alpha2 As Integer, ByVal red2 As Integer, ByVal green2 As Integer, ByVal blue2 As Integer, ByVal text As String, ByVal description As String, ByVal Winkel As Short)
         Me.SetStyle(ControlStyles.UserPaint Or ControlStyles.AllPaintingInWmPaint Or ControlStyles.DoubleBuffer, True)
         Dim gr As Graphics
-        Dim image As New Bitmap(Me.bg.Size.Width, Me.bg.Size.Height)
+        Dim image As Bitmap
         ' Drawing goes onto a clone, so bg stays blank and repeated calls don't stack text on
         ' text.
         image = Me.bg.Clone
@@ -71,6 +71,7 @@ Public Class Button
             Me.BackgroundImage = image
             gr.Dispose()
         End If
+        If Me.bgimage IsNot Nothing Then Me.bgimage.Dispose()
         Me.bgimage = image
     End Sub
 
@@ -83,6 +84,7 @@ Public Class Button
         gr = Me.CreateGraphics
         gr.DrawRectangle(Pen, 0, 0, Me.Size.Width - 1, Me.Size.Height - 1)
         gr.Dispose()
+        Pen.Dispose()
     End Sub
     Private Sub Button_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.MouseLeave
         Me.Refresh()

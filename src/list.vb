@@ -814,7 +814,7 @@ Public Class list
         pfläche = btnarray.CreateGraphics
         ' DrawRectangle covers width plus one pixels, so 1 is subtracted to keep the right and
         ' bottom edges inside.
-        pfläche.DrawRectangle(pinsel, 0, 0, Me.Size.Width - 1, Me.Size.Height - 1)
+        pfläche.DrawRectangle(pinsel, 0, 0, btnarray.Size.Width - 1, btnarray.Size.Height - 1)
         pfläche.Dispose()
     End Sub
 
