@@ -154,7 +154,7 @@ Public Class bg
 
                 ' %u and %t are replaced by used and total size in GiB (bytes / 1024³) with one
                 ' decimal. For example, 16,000,000,000 bytes prints as 14.9.
-                g.DrawString(sprachdb.language(111).Replace("%u", Format(My.Computer.FileSystem.GetDriveInfo(Strings.Left(My.Application.Info.DirectoryPath, 3)).TotalSize / 1024 / 1024 / 1024 - My.Computer.FileSystem.GetDriveInfo(Strings.Left(My.Application.Info.DirectoryPath, 3)).TotalFreeSpace / 1024 / 1024 / 1024, "N1")).Replace("%t", Format(My.Computer.FileSystem.GetDriveInfo(Strings.Left(My.Application.Info.DirectoryPath, 3)).TotalSize / 1024 / 1024 / 1024, "N1")), New Font("Arian Narrow", 9, FontStyle.Regular, GraphicsUnit.Pixel), col3, Me.progress.X + 0, Me.progress.Y, Fo)
+                g.DrawString(sprachdb.language(111).Replace("%u", Format(My.Computer.FileSystem.GetDriveInfo(Strings.Left(My.Application.Info.DirectoryPath, 3)).TotalSize / 1024 / 1024 / 1024 - My.Computer.FileSystem.GetDriveInfo(Strings.Left(My.Application.Info.DirectoryPath, 3)).TotalFreeSpace / 1024 / 1024 / 1024, "N1")).Replace("%t", Format(My.Computer.FileSystem.GetDriveInfo(Strings.Left(My.Application.Info.DirectoryPath, 3)).TotalSize / 1024 / 1024 / 1024, "N1")), New Font("Arial Narrow", 9, FontStyle.Regular, GraphicsUnit.Pixel), col3, Me.progress.X + 0, Me.progress.Y, Fo)
 
             Else
                 Dim rec = New Rectangle(Me.progress.X, Me.progress.Y, CType(progress2(0), Integer), CType(Me.progress2(1), Integer))
@@ -194,14 +194,16 @@ Public Class bg
                 g.TranslateTransform(p.X, p.Y)
 
                 ' %f and %t are replaced by free and total size in GiB with one decimal.
-                g.DrawString(sprachdb.language(112).Replace("%f", Format(My.Computer.FileSystem.GetDriveInfo(Strings.Left(My.Application.Info.DirectoryPath, 3)).TotalFreeSpace / 1024 / 1024 / 1024, "N1")).Replace("%t", Format(My.Computer.FileSystem.GetDriveInfo(Strings.Left(My.Application.Info.DirectoryPath, 3)).TotalSize / 1024 / 1024 / 1024, "N1")), New Font("Arian Narrow", 9, FontStyle.Regular, GraphicsUnit.Pixel), col3, Me.progress.X + 0, Me.progress.Y, Fo)
+                g.DrawString(sprachdb.language(112).Replace("%f", Format(My.Computer.FileSystem.GetDriveInfo(Strings.Left(My.Application.Info.DirectoryPath, 3)).TotalFreeSpace / 1024 / 1024 / 1024, "N1")).Replace("%t", Format(My.Computer.FileSystem.GetDriveInfo(Strings.Left(My.Application.Info.DirectoryPath, 3)).TotalSize / 1024 / 1024 / 1024, "N1")), New Font("Arial Narrow", 9, FontStyle.Regular, GraphicsUnit.Pixel), col3, Me.progress.X + 0, Me.progress.Y, Fo)
 
             End If
            
         End If
+        g.Dispose()
+        col.Dispose() : col2.Dispose() : col3.Dispose()
         ' This snapshot of the finished face is taken after all drawing and before any hover image
-        ' is painted. The MouseLeave handlers restore it, because the hover handlers draw straight
-        ' onto facebitmap.
+        ' is painted. The MouseLeave handlers show it again, and the hover handlers draw onto a
+        ' fresh copy of it.
         Me.first = Me.facebitmap.Clone
         Try
 
@@ -288,8 +290,10 @@ Public Class bg
 
     Private Sub PictureBox1_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox1.MouseEnter
         Dim g As Graphics
+        Me.facebitmap = Me.first.Clone
         g = Graphics.FromImage(Me.facebitmap)
         g.DrawImage(Me.minimizehover, Me.PictureBox1.Location.X, Me.PictureBox1.Location.Y, Me.minimizehover.Width, Me.minimizehover.Height)
+        g.Dispose()
         Me.SetBitmap(facebitmap)
     End Sub
 
@@ -408,8 +412,10 @@ Public Class bg
         ' The hover image is painted only when the options button itself was drawn in loading.
         If options = True Then
             Dim g As Graphics
+            Me.facebitmap = Me.first.Clone
             g = Graphics.FromImage(Me.facebitmap)
             g.DrawImage(Me.optionshover, Me.PictureBox2.Location.X, Me.PictureBox2.Location.Y, Me.optionshover.Width, Me.optionshover.Height)
+            g.Dispose()
             Me.SetBitmap(facebitmap)
         End If
         

@@ -69,4 +69,15 @@ Public Class Form1Tests
         Assert.Equal({"Büro", "Büro", "Internet"}, f.category)
         Assert.Equal("z.png", f.symbols(Array.IndexOf(f.names, "Zeta")))
     End Sub
+
+    <Fact>
+    Public Sub FaceShowsOnlyTheHoveredPicture()
+        Open(Settings(""))
+        Dim face As bg = My.Forms.bg
+        Invoke(face, "PictureBox1_MouseEnter", face.PictureBox1, EventArgs.Empty)
+        Invoke(face, "PictureBox1_MouseLeave", face.PictureBox1, EventArgs.Empty)
+        Invoke(face, "PictureBox2_MouseEnter", face.PictureBox2, EventArgs.Empty)
+        ' exit.png, not exithover.png, while the pointer is on the options picture
+        Assert.Equal(Color.FromArgb(255, 200, 60, 60).ToArgb(), face.facebitmap.GetPixel(355, 13).ToArgb())
+    End Sub
 End Class
