@@ -897,7 +897,7 @@ Partial Public Class Form1
                 ComboBox1.SelectedIndex = ComboBox1.SelectedIndex - 1
             End If
         ElseIf e.KeyChar = "Down" Then
-            If ComboBox1.SelectedIndex < ComboBox1.SelectedIndex - 1 Then
+            If ComboBox1.SelectedIndex < ComboBox1.Items.Count - 1 Then
                 ComboBox1.SelectedIndex = ComboBox1.SelectedIndex + 1
             End If
         Else
@@ -969,7 +969,7 @@ Partial Public Class Form1
 
 
             Catch ex As Exception
-
+                MessageBox.Show(ex.Message, language(135), MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         End If
     End Sub
@@ -1073,6 +1073,7 @@ Partial Public Class Form1
         End If
         lvSort.Visible = False
         Me.Controls.Remove(lvSort)
+        lvSort.Dispose() : ImageList.Dispose()
 
     End Sub
 
@@ -1160,6 +1161,7 @@ Partial Public Class Form1
 
         lvSort.Visible = False
         Me.Controls.Remove(lvSort)
+        lvSort.Dispose() : ImageList.Dispose()
     End Sub
 
     Private Sub Form1_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
@@ -1259,8 +1261,8 @@ Partial Public Class Form1
         Timer4.Stop()
     End Sub
 
-    Private Sub Form1_KeyPress(sender As Object, e As KeyPressEventArgs) Handles Me.KeyPress
-        If e.KeyChar = "Up" Then ' Some code execute when up button ispressed, like.
+    Private Sub Form1_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+        If e.KeyCode = Keys.Up Then
             If List1.btnselected > 0 Then
                 List1.btnArray(List1.btnselected).Refresh()
                 List1.btnselected = List1.btnselected - 1
@@ -1268,9 +1270,10 @@ Partial Public Class Form1
             End If
 
 
-        ElseIf e.KeyChar = "Down" Then
+        ElseIf e.KeyCode = Keys.Down And List1.btnselected < names.Length - 1 Then
 
-            List1.btnArray(List1.btnselected).Refresh()
+            ' -1 (set when the mouse enters the list) is no tile; Down then selects the first.
+            If List1.btnselected > -1 Then List1.btnArray(List1.btnselected).Refresh()
             List1.btnselected = List1.btnselected + 1
             List1.PaintBorder(List1.btnArray(List1.btnselected))
 
@@ -1278,6 +1281,17 @@ Partial Public Class Form1
             e.Handled = True
         End If
     End Sub
+
+    Protected Overrides Function ProcessCmdKey(ByRef msg As Message, keyData As Keys) As Boolean
+        ' Up and Down on a tile are dialog keys: they would only move the focus to the next tile
+        ' and raise no KeyDown. Every parent of the focused control sees them here first, so
+        ' while the list holds the focus they go to the key handler above.
+        If List1.ContainsFocus And ((keyData And Keys.KeyCode) = Keys.Up Or (keyData And Keys.KeyCode) = Keys.Down) Then
+            Form1_KeyDown(Me, New KeyEventArgs(keyData))
+            Return True
+        End If
+        Return MyBase.ProcessCmdKey(msg, keyData)
+    End Function
 
     Private Sub BeendenUndUSBStickEntfernenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles BeendenUndUSBStickEntfernenToolStripMenuItem.Click
         Dim proc As New Process()

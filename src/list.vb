@@ -772,8 +772,8 @@ Public Class list
 #End Region
 
 #Region "Pfeil Steuerung"
-    Private Sub list_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
-        If e.KeyChar = "Up" Then
+    Private Sub list_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
+        If e.KeyCode = Keys.Up Then
 
 
             ' Keeps the selection from moving below index 0.
@@ -788,10 +788,11 @@ Public Class list
                 PaintBorder(btnArray(btnselected))
             End If
 
-        ElseIf e.KeyChar = "Down" Then
+        ElseIf e.KeyCode = Keys.Down And btnselected < names.Length - 1 Then
 
 
-            btnArray(btnselected).Refresh()
+            ' -1 (set when the mouse enters the list) is no tile; Down then selects the first.
+            If btnselected > -1 Then btnArray(btnselected).Refresh()
             btnselected = btnselected + 1
 
 

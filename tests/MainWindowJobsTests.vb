@@ -181,18 +181,24 @@ Public Class MainWindowJobsTests
     End Sub
 
     <Fact>
-    Public Sub KeysAreSwallowedAndMoveNothing()
-        Dim f As Form1 = Open("", "A|/bin/true|", "B|/bin/true|")
-        Dim selected As Single = f.List1.btnselected
-        ' The handlers compare the typed character with "Up" and "Down", which no single character
-        ' equals, so every key is swallowed and neither the tile nor the category moves.
-        For Each c As Control In {f.List1, f.ComboBox1, f}
-            Dim e As New KeyPressEventArgs("U"c)
-            Invoke(c, "OnKeyPress", e)
-            Assert.True(e.Handled)
+    Public Sub ArrowKeysMoveTheTileSelectionAndTheCategory()
+        Dim f As Form1 = Open("", "A|/bin/true|", "B|/bin/true|", "C|/bin/true|")
+        Dim tile As Button = Tiles(f)(0)
+        tile.Focus()
+        ' Each key down goes to the focused tile as the message loop hands it over: PreProcessMessage
+        ' and, unless that takes it, the window procedure. No events run in between, so the pointer
+        ' entering the list (selection -1) comes before the keys or after them.
+        For Each k As Keys In {Keys.Down, Keys.Down, Keys.Down, Keys.Up}
+            Dim m As Message = Message.Create(tile.Handle, &H100, New IntPtr(k), IntPtr.Zero)
+            If Not tile.PreProcessMessage(m) Then Invoke(tile, "WndProc", m)
         Next
-        Assert.Equal(selected, f.List1.btnselected)
-        Assert.Equal(0, f.ComboBox1.SelectedIndex)
+        Assert.Equal(1.0F, f.List1.btnselected)
+        ' The category box moves one item a key, by its own arrow handling.
+        Invoke(f.ComboBox1, "OnKeyDown", New KeyEventArgs(Keys.Down))
+        Assert.Equal(1, f.ComboBox1.SelectedIndex)
+        Dim e As New KeyPressEventArgs("U"c)
+        Invoke(f.ComboBox1, "OnKeyPress", e)
+        Assert.True(e.Handled)
     End Sub
 
     <Fact>
