@@ -80,6 +80,7 @@ Partial Public Class Form1
     Friend tsin As ToolStripMenuItem
     Private Declare Auto Function SHGetFileInfo Lib "shell32.dll" (ByVal pszPath As String, ByVal dwFileAttributes As Integer, ByRef psfi As SHFILEINFO, ByVal cbFileInfo As Integer, ByVal uFlags As Integer) As IntPtr
     Private Declare Function ExtractIcon Lib "shell32.dll" Alias "ExtractIconA" (ByVal hInst As IntPtr, ByVal lpszExeFileName As String, ByVal nIconIndex As Integer) As IntPtr
+    Private Declare Function DestroyIcon Lib "user32.dll" (ByVal hIcon As IntPtr) As Boolean
 #End Region
 
     Public Sub New()
@@ -425,8 +426,9 @@ Partial Public Class Form1
                 Marshal.SizeOf(fi), _
                 SHGFI_ICON)
             ' If no icon was returned, FromHandle throws and the function returns Nothing, so
-            ' callers must handle Nothing.
-            ic = Icon.FromHandle(fi.hIcon)
+            ' callers must handle Nothing. The copy owns its own icon, so the handle is destroyed.
+            ic = CType(Icon.FromHandle(fi.hIcon).Clone(), Icon)
+            DestroyIcon(fi.hIcon)
         Catch ex As Exception
             fi.szDisplayName = New String(Chr(0), 260)
         End Try
