@@ -83,6 +83,8 @@ Public Class add
                 End If
             End If
         End If
+        ' The new Form1 is not the first of the run, so it runs no start actions again.
+        opening.opened = "false"
         Form1.Show()
         TextBox1.Text = ""
         TextBox3.Text = ""

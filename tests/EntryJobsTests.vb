@@ -132,6 +132,28 @@ Public Class EntryJobsTests
     End Sub
 
     <Fact>
+    Public Sub EditAndAddHandBackWithoutRunningTheStartActionsAgain()
+        Dim marker As String = Path.Combine(My.Application.Info.DirectoryPath, "startaktion.txt")
+        Dim action As String = "[Aktion 1]" & vbLf & "Name=M" & vbLf & "Nachfragen=No" & vbLf & "Pfad=/bin/touch" & vbLf & "Zeitpunkt=Start" & vbLf & "Parameter=" & marker & vbLf
+        ' Each hand-off is the first of its run, as only the first one could run them again.
+        Dim f As Form1 = Open(action)
+        Assert.True(WaitFor(marker))
+        File.Delete(marker)
+        f.List1.Controls.OfType(Of Button)().First().BearbeitenToolStripMenuItem.PerformClick()
+        My.Forms.editlist.NewButton1.PerformClick()
+        Threading.Thread.Sleep(500)
+        Assert.False(File.Exists(marker))
+        Open(action).VistaButton4.PerformClick()
+        Assert.True(WaitFor(marker))
+        File.Delete(marker)
+        My.Forms.add.TextBox1.Text = "Neu"
+        My.Forms.add.TextBox3.Text = "/bin/true"
+        My.Forms.add.NewButton1.PerformClick()
+        Threading.Thread.Sleep(500)
+        Assert.False(File.Exists(marker))
+    End Sub
+
+    <Fact>
     Public Sub AutoHideStartsWhenTheMouseLeavesAndItsTickHidesBothWindows()
         Dim f As Form1 = Open("AutoHide=1" & vbLf)
         Invoke(f, "OnMouseLeave", EventArgs.Empty)
