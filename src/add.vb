@@ -256,11 +256,11 @@ Public Class add
 
     Private Sub TextBox5_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox5.Enter
         ' Focusing the icon box always clears it and opens the picker at once. If nothing ends up
-        ' chosen, the placeholder is restored below.
+        ' chosen, or the picker is cancelled, the placeholder is restored below.
         TextBox5.Text = ""
         TextBox5.ForeColor = Color.Black
         TextBox5.BackColor = Color.White
-        OpenFileDialog2.ShowDialog()
+        If OpenFileDialog2.ShowDialog() <> DialogResult.OK Then OpenFileDialog2.FileName = ""
         If OpenFileDialog2.FileName <> "" Then
             If OpenFileDialog2.FileName.StartsWith(Strings.Left(My.Application.Info.DirectoryPath, 2)) Then
                 Try
