@@ -50,8 +50,10 @@ Public Class Button
         If Me.compact = False Then
             Dim solidbrush As New SolidBrush(Color.FromArgb(alpha, red, green, blue))
             Dim solidbrush2 As New SolidBrush(Color.FromArgb(alpha2, red2, green2, blue2))
-            gr.DrawString(text, New Font("Verdana", 10.25, FontStyle.Bold, GraphicsUnit.Pixel), solidbrush, 49, 6)
-            gr.DrawString(description, New Font("Arial", 6.75), solidbrush2, 50, 18)
+            Dim schrift As New Font("Verdana", 10.25, FontStyle.Bold, GraphicsUnit.Pixel)
+            Dim schrift2 As New Font("Arial", 6.75)
+            gr.DrawString(text, schrift, solidbrush, 49, 6)
+            gr.DrawString(description, schrift2, solidbrush2, 50, 18)
             ' DrawImage throws when Me.image is Nothing, so a tile without an icon still shows its
             ' text.
             Try
@@ -60,16 +62,19 @@ Public Class Button
             End Try
             Me.BackgroundImage = image
             gr.Dispose()
+            solidbrush.Dispose() : solidbrush2.Dispose() : schrift.Dispose() : schrift2.Dispose()
         Else
             Dim solidbrush As New SolidBrush(Color.FromArgb(alpha, red, green, blue))
             Dim solidbrush2 As New SolidBrush(Color.FromArgb(alpha2, red2, green2, blue2))
-            gr.DrawString(text, New Font("Arial", 10.25, FontStyle.Bold, GraphicsUnit.Pixel), solidbrush, 25, 3)
+            Dim schrift As New Font("Arial", 10.25, FontStyle.Bold, GraphicsUnit.Pixel)
+            gr.DrawString(text, schrift, solidbrush, 25, 3)
             Try
                 gr.DrawImage(Me.image, 2, 2, 16, 16)
             Catch ex As Exception
             End Try
             Me.BackgroundImage = image
             gr.Dispose()
+            solidbrush.Dispose() : solidbrush2.Dispose() : schrift.Dispose()
         End If
         If Me.bgimage IsNot Nothing Then Me.bgimage.Dispose()
         Me.bgimage = image

@@ -171,6 +171,7 @@ Imports System.Drawing.Drawing2D
 
     Private Sub SetMouseOver()
         blueBorder = True
+        Me.BackgroundImage.Dispose() : PictureBox1.BackgroundImage.Dispose() : PictureBox2.BackgroundImage.Dispose()
         Me.BackgroundImage = My.Resources.newbutton_hover_middle
         PictureBox1.BackgroundImage = My.Resources.newbutton_hover_left
         PictureBox2.BackgroundImage = My.Resources.newbutton_hover_right
@@ -184,6 +185,7 @@ Imports System.Drawing.Drawing2D
         ' flag and returns. The button keeps its hover or pressed images after a click. The next
         ' SetMouseLeave restores the normal images.
         If keepDown Then keepDown = False : Return
+        Me.BackgroundImage.Dispose() : PictureBox1.BackgroundImage.Dispose() : PictureBox2.BackgroundImage.Dispose()
         Me.BackgroundImage = My.Resources.newbutton_middle
         PictureBox1.BackgroundImage = My.Resources.newbutton_left
         PictureBox2.BackgroundImage = My.Resources.newbutton_right
@@ -193,6 +195,7 @@ Imports System.Drawing.Drawing2D
 
     Private Sub SetMouseDown()
         blueBorder = True
+        Me.BackgroundImage.Dispose() : PictureBox1.BackgroundImage.Dispose() : PictureBox2.BackgroundImage.Dispose()
         Me.BackgroundImage = My.Resources.newbutton_pressed_middle
         PictureBox1.BackgroundImage = My.Resources.newbutton_pressed_left
         PictureBox2.BackgroundImage = My.Resources.newbutton_pressed_right

@@ -96,7 +96,9 @@ Public Class list
                                ControlStyles.DoubleBuffer, True)
         ' The background slice must match the button size set below: width minus 20, and height 38
         ' or 20. The control must be wider than 20 pixels, because a bitmap with zero or negative
-        ' width throws, and this happens outside any Try.
+        ' width throws, and this happens outside any Try. The previous call's slice goes with its
+        ' buttons below.
+        If imagebg IsNot Nothing Then imagebg.Dispose()
         If compact = False Then
             imagebg = GetPicturePart(bg, New Rectangle(0, 0, Me.Width - 20, 38))
         Else
@@ -112,9 +114,10 @@ Public Class list
         Next
 
         ' Takes the previous call's buttons off the control so the new set does not stack on top
-        ' of them.
+        ' of them, and frees them.
         For i = 0 To btnArray.Length - 1
             Me.Controls.Remove(btnArray(i))
+            If btnArray(i) IsNot Nothing Then btnArray(i).Dispose()
         Next
 
 
