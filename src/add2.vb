@@ -190,7 +190,7 @@ With optionen
         TextBox5.Text = ""
         TextBox5.ForeColor = Color.Black
         TextBox5.BackColor = Color.White
-        OpenFileDialog2.ShowDialog()
+        If OpenFileDialog2.ShowDialog() <> DialogResult.OK Then OpenFileDialog2.FileName = ""
         If OpenFileDialog2.FileName <> "" Then
             If OpenFileDialog2.FileName.StartsWith(Microsoft.VisualBasic.Left(My.Application.Info.DirectoryPath, 2)) Then
                 Try

@@ -281,14 +281,14 @@ Public Class editlist
     End Sub
 
     ''' <summary>
-    ''' Entering the field always clears it and opens the icon picker. If nothing is chosen, the
-    ''' placeholder comes back below.
+    ''' Entering the field always clears it and opens the icon picker. If nothing is chosen, or the
+    ''' picker is cancelled, the placeholder comes back below.
     ''' </summary>
     Private Sub TextBox5_Enter_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox5.Enter
         TextBox5.Text = ""
         TextBox5.ForeColor = Color.Black
         TextBox5.BackColor = Color.White
-        OpenFileDialog2.ShowDialog()
+        If OpenFileDialog2.ShowDialog() <> DialogResult.OK Then OpenFileDialog2.FileName = ""
         If OpenFileDialog2.FileName <> "" Then
             If OpenFileDialog2.FileName().StartsWith(Microsoft.VisualBasic.Left(My.Application.Info.DirectoryPath, 2)) Then
                 Try
