@@ -148,16 +148,18 @@ Public Class Button
                     Continue For
                 End If
                 ' Shifts every later entry down one place, in the file and in both sets of arrays.
-                ' Section count+1 receives the values of index count+1.
+                ' Section count+1 receives the values of section count+2. A sort reorders only the
+                ' arrays, so they are shifted from this tile's own index, number.
                 For count = i To Form1.names.Length - 2
-                    INIAccess.INIWrite(My.Application.Info.DirectoryPath & "\uss_data\settings.ini", "Programm " & count + 1, "Name", Form1.names(count + 1))
-                    INIAccess.INIWrite(My.Application.Info.DirectoryPath & "\uss_data\settings.ini", "Programm " & count + 1, "Beschreibung", Form1.descriptions(count + 1))
-                    INIAccess.INIWrite(My.Application.Info.DirectoryPath & "\uss_data\settings.ini", "Programm " & count + 1, "Symbol", Form1.symbols(count + 1))
-                    ' The current drive is written back as %DRIVE%, so the file still works when
-                    ' the drive letter changes.
-                    INIAccess.INIWrite(My.Application.Info.DirectoryPath & "\uss_data\settings.ini", "Programm " & count + 1, "Start", Form1.startfiles(count + 1).Replace(Strings.Left(My.Application.Info.DirectoryPath, 2), "%DRIVE%"))
-                    INIAccess.INIWrite(My.Application.Info.DirectoryPath & "\uss_data\settings.ini", "Programm " & count + 1, "Kategorie", Form1.category(count + 1).Replace(Strings.Left(My.Application.Info.DirectoryPath, 2), "%DRIVE%"))
-                    INIAccess.INIWrite(My.Application.Info.DirectoryPath & "\uss_data\settings.ini", "Programm " & count + 1, "Parameter", Form1.arguments(count + 1))
+                    INIAccess.INIWrite(My.Application.Info.DirectoryPath & "\uss_data\settings.ini", "Programm " & count + 1, "Name", INIAccess.INIRead(My.Application.Info.DirectoryPath & "\uss_data\settings.ini", "Programm " & count + 2, "Name", ""))
+                    INIAccess.INIWrite(My.Application.Info.DirectoryPath & "\uss_data\settings.ini", "Programm " & count + 1, "Beschreibung", INIAccess.INIRead(My.Application.Info.DirectoryPath & "\uss_data\settings.ini", "Programm " & count + 2, "Beschreibung", ""))
+                    INIAccess.INIWrite(My.Application.Info.DirectoryPath & "\uss_data\settings.ini", "Programm " & count + 1, "Symbol", INIAccess.INIRead(My.Application.Info.DirectoryPath & "\uss_data\settings.ini", "Programm " & count + 2, "Symbol", ""))
+                    ' The stored values are copied as they are, so %DRIVE% stays in its place.
+                    INIAccess.INIWrite(My.Application.Info.DirectoryPath & "\uss_data\settings.ini", "Programm " & count + 1, "Start", INIAccess.INIRead(My.Application.Info.DirectoryPath & "\uss_data\settings.ini", "Programm " & count + 2, "Start", ""))
+                    INIAccess.INIWrite(My.Application.Info.DirectoryPath & "\uss_data\settings.ini", "Programm " & count + 1, "Kategorie", INIAccess.INIRead(My.Application.Info.DirectoryPath & "\uss_data\settings.ini", "Programm " & count + 2, "Kategorie", ""))
+                    INIAccess.INIWrite(My.Application.Info.DirectoryPath & "\uss_data\settings.ini", "Programm " & count + 1, "Parameter", INIAccess.INIRead(My.Application.Info.DirectoryPath & "\uss_data\settings.ini", "Programm " & count + 2, "Parameter", ""))
+                Next
+                For count = number To Form1.names.Length - 2
                     Form1.names(count) = Form1.names(count + 1)
                     Form1.descriptions(count) = Form1.descriptions(count + 1)
                     Form1.arguments(count) = Form1.arguments(count + 1)
@@ -174,9 +176,9 @@ Public Class Button
                 ' arrays must keep the same length, because one index addresses all of them.
                 ReDim Preserve Form1.names(Form1.names.Length - 2), Form1.descriptions(Form1.descriptions.Length - 2), Form1.symbols(Form1.symbols.Length - 2), Form1.category(Form1.category.Length - 2), Form1.startfiles(Form1.startfiles.Length - 2), Form1.arguments(Form1.arguments.Length - 2)
                 ReDim Preserve Form1.List1.names(Form1.List1.names.Length - 2), Form1.List1.descriptions(Form1.List1.descriptions.Length - 2), Form1.List1.category(Form1.List1.category.Length - 2), Form1.List1.startfiles(Form1.List1.startfiles.Length - 2), Form1.List1.arguments(Form1.List1.arguments.Length - 2)
-                ' Icon positions follow the array index, so the icon at i goes too. List1.ImageList1 is
-                ' this same list, so it is removed once.
-                Form1.ImageList1.Images.RemoveAt(i)
+                ' Icon positions follow the array index, so the icon at number goes too. List1.ImageList1
+                ' is this same list, so it is removed once.
+                Form1.ImageList1.Images.RemoveAt(number)
                 ' This must run after the ReDim, because it uses the new length. With 5 entries
                 ' the arrays shrink to 4, and the now duplicate "Programm 5" is removed.
                 INIAccess.INIDelete(My.Application.Info.DirectoryPath & "\uss_data\settings.ini", "Programm " & Form1.names.Length + 1)
@@ -232,8 +234,8 @@ Public Class Button
                 editlist.TextBox4.BackColor = Color.Gainsboro
                 editlist.TextBox4.ForeColor = Color.Gray
             End If
-            If Form1.symbols(i).ToString <> "" Then
-                editlist.TextBox5.Text = Form1.symbols(i).ToString
+            If Form1.symbols(number).ToString <> "" Then
+                editlist.TextBox5.Text = Form1.symbols(number).ToString
                 editlist.TextBox5.ForeColor = Color.Black
                 editlist.TextBox5.BackColor = Color.White
             Else
@@ -244,7 +246,7 @@ Public Class Button
             editlist.names = Form1.names
             editlist.arguments = Form1.arguments
             editlist.startfiles = Form1.startfiles
-            editlist.category = Form1.category(i).ToString
+            editlist.category = Form1.category(number).ToString
             editlist.item = i
             editlist.Show()
         Next

@@ -36,11 +36,12 @@ Public Class editlist
         Try
             For i = 0 To names.Length - 1
                 ' The entry being edited is skipped, so keeping its own name does not count as a
-                ' duplicate.
+                ' duplicate. item counts sections, which a sort leaves in place, so the names are
+                ' read from them.
                 If i = item Then
                     Continue For
                 End If
-                If TextBox1.Text = names(i) Then
+                If TextBox1.Text = INIAccess.INIRead(My.Application.Info.DirectoryPath & "\uss_data\settings.ini", "Programm " & (i + 1), "Name", "") Then
                     MessageBox.Show(sprachdb.language(161), sprachdb.language(135), MessageBoxButtons.OK, MessageBoxIcon.Error)
                     Return
                 End If

@@ -132,6 +132,15 @@ Public Class EntryJobsTests
     End Sub
 
     <Fact>
+    Public Sub TileMenuEditsAnEntryUnderItsOwnNameAfterASort()
+        Open("Sorting=Name" & vbLf).List1.Controls.OfType(Of Button)().Single(Function(b) b.title = "Zeta").BearbeitenToolStripMenuItem.PerformClick()
+        My.Forms.editlist.TextBox2.Text = "neu"
+        My.Forms.editlist.NewButton1.PerformClick()
+        Assert.Empty(Messages)
+        Assert.Equal("neu", INIAccess.INIRead(Data & "settings.ini", "Programm 1", "Beschreibung"))
+    End Sub
+
+    <Fact>
     Public Sub EditAndAddHandBackWithoutRunningTheStartActionsAgain()
         Dim marker As String = Path.Combine(My.Application.Info.DirectoryPath, "startaktion.txt")
         Dim action As String = "[Aktion 1]" & vbLf & "Name=M" & vbLf & "Nachfragen=No" & vbLf & "Pfad=/bin/touch" & vbLf & "Zeitpunkt=Start" & vbLf & "Parameter=" & marker & vbLf

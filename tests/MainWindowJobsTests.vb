@@ -110,6 +110,16 @@ Public Class MainWindowJobsTests
     End Sub
 
     <Fact>
+    Public Sub TileMenuDeletesTheChosenEntryAfterASort()
+        ' Sorted, the tiles A, B, C stand over the sections C, A, B.
+        Dim f As Form1 = Open("Sorting=Name" & vbLf, "C|/bin/true|", "A|/bin/true|", "B|/bin/false|")
+        Answer = DialogResult.Yes
+        Tiles(f)(2).LöschenToolStripMenuItem.PerformClick()
+        Assert.Equal({"A", "B"}, Titles(f))
+        Assert.Equal({"A", "B", ""}, {1, 2, 3}.Select(Function(n) INIAccess.INIRead(Data & "settings.ini", "Programm " & n, "Name")).ToArray())
+    End Sub
+
+    <Fact>
     Public Sub TileMenuDeletesOneOfTwoIdenticalEntriesAndTheLastEntry()
         Dim f As Form1 = Open("", "A|/bin/true|%DRIVE%x", "B|/bin/false|", "A|/bin/true|%DRIVE%x")
         Answer = DialogResult.Yes
