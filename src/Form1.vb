@@ -1266,7 +1266,7 @@ Partial Public Class Form1
     Private Sub Form1_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Up Then
             If List1.btnselected > 0 Then
-                List1.btnArray(List1.btnselected).Refresh()
+                If List1.btnArray(List1.btnselected) IsNot Nothing Then List1.btnArray(List1.btnselected).Refresh()
                 List1.btnselected = List1.btnselected - 1
                 List1.PaintBorder(List1.btnArray(List1.btnselected))
             End If
@@ -1275,7 +1275,7 @@ Partial Public Class Form1
         ElseIf e.KeyCode = Keys.Down And List1.btnselected < names.Length - 1 Then
 
             ' -1 (set when the mouse enters the list) is no tile; Down then selects the first.
-            If List1.btnselected > -1 Then List1.btnArray(List1.btnselected).Refresh()
+            If List1.btnselected > -1 AndAlso List1.btnArray(List1.btnselected) IsNot Nothing Then List1.btnArray(List1.btnselected).Refresh()
             List1.btnselected = List1.btnselected + 1
             List1.PaintBorder(List1.btnArray(List1.btnselected))
 

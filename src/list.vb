@@ -114,10 +114,10 @@ Public Class list
         Next
 
         ' Takes the previous call's buttons off the control so the new set does not stack on top
-        ' of them, and frees them.
+        ' of them, and frees them; an entry that gets no new tile leaves an empty slot.
         For i = 0 To btnArray.Length - 1
             Me.Controls.Remove(btnArray(i))
-            If btnArray(i) IsNot Nothing Then btnArray(i).Dispose()
+            If btnArray(i) IsNot Nothing Then btnArray(i).Dispose() : btnArray(i) = Nothing
         Next
 
 
@@ -785,7 +785,7 @@ Public Class list
 
                 ' The border is drawn straight to the screen and is not kept. Refreshing the old
                 ' button erases its border before the selection moves.
-                btnArray(btnselected).Refresh()
+                If btnArray(btnselected) IsNot Nothing Then btnArray(btnselected).Refresh()
                 btnselected = btnselected - 1
 
                 PaintBorder(btnArray(btnselected))
@@ -795,7 +795,7 @@ Public Class list
 
 
             ' -1 (set when the mouse enters the list) is no tile; Down then selects the first.
-            If btnselected > -1 Then btnArray(btnselected).Refresh()
+            If btnselected > -1 AndAlso btnArray(btnselected) IsNot Nothing Then btnArray(btnselected).Refresh()
             btnselected = btnselected + 1
 
 
@@ -811,6 +811,8 @@ Public Class list
     ''' Draws a one-off outline with CreateGraphics. The next repaint of the button removes it.
     ''' </summary>
     Friend Sub PaintBorder(ByVal btnarray As Button)
+        ' An entry whose start file is missing has no tile, so its empty slot gets no border.
+        If btnarray Is Nothing Then Return
         ' farbeborder holds alpha, red, green and blue in that order, as Color.FromArgb expects.
         Dim pinsel As Pen = New Pen(Color.FromArgb(farbeborder(0), farbeborder(1), farbeborder(2), farbeborder(3)))
 

@@ -192,7 +192,8 @@ Public Class MainWindowJobsTests
 
     <Fact>
     Public Sub ArrowKeysMoveTheTileSelectionAndTheCategory()
-        Dim f As Form1 = Open("", "A|/bin/true|", "B|/bin/true|", "C|/bin/true|")
+        ' B's start file is missing, so it has no tile; the selection passes over its empty slot.
+        Dim f As Form1 = Open("", "A|/bin/true|", "B|/nichtda/b|", "C|/bin/true|")
         Dim tile As Button = Tiles(f)(0)
         tile.Focus()
         ' Each key down goes to the focused tile as the message loop hands it over: PreProcessMessage
