@@ -270,7 +270,7 @@ Public Class Button
     ''' </summary>
     Private Sub AlsAdministratorAusführenToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AlsAdministratorAusführenToolStripMenuItem.Click
         Try
-            Form1.List1.test = Form1.List1.arguments(nummer)
+            Form1.List1.argument = Form1.List1.arguments(nummer)
             If Form1.List1.startfiles(nummer).StartsWith("\") Then
                 ' The first argument is the full path without the file name. For example,
                 ' "E:\X\Programme\App\a.exe" gives "E:\X\Programme\App\".

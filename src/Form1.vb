@@ -6,7 +6,7 @@ Partial Public Class Form1
 #Region "declarations"
 
     Public Const MOD_ALT = &H1 'Ein Hotkey muss eine Alt Kombination sein
-    Public Const VK_NUMPAD1 = &H5A 'Die benötigte Taste in Hex; Z
+    Public Const VK_Z = &H5A 'Die benötigte Taste in Hex; Z
     Public Const WM_HOTKEY = &H312 'Nachricht, die die betreffende Funktionstaste an das angewählte Formular weiterleitet
     Public Declare Function RegisterHotKey Lib "user32" (ByVal hwnd As IntPtr, ByVal id As Integer, ByVal fsModifiers As Integer, ByVal vk As Integer) As Integer
     Public Declare Function UnregisterHotKey Lib "user32" (ByVal hwnd As IntPtr, ByVal id As Integer) As Integer
@@ -70,7 +70,7 @@ Partial Public Class Form1
     Dim button3 As Image
     Dim buttonfarbe
     Private lvwColumnSorter = New ListViewColumnSorter()
-    Dim test As String
+    Dim argument As String
     Friend ending As String = "true"
     Dim buttonbg As Boolean = True
     Private Const SHGFI_ICON As Integer = &H100
@@ -441,9 +441,9 @@ Partial Public Class Form1
 #End Region
 
     ''' <summary>
-    ''' Arguments come from the field test, not from a parameter, so every caller must set test
-    ''' first; if test is Nothing the Contains call throws. %DRIVE% in the file name and in the
-    ''' arguments becomes the launcher's drive, e.g. "E:".
+    ''' Arguments come from the field argument, not from a parameter, so every caller must set
+    ''' argument first; if argument is Nothing the Contains call throws. %DRIVE% in the file name
+    ''' and in the arguments becomes the launcher's drive, e.g. "E:".
     ''' </summary>
     Private Sub startProcess(ByVal path As String, ByVal filename As String, ByVal nowait As Boolean)
         Dim proc As New Process()
@@ -453,10 +453,10 @@ Partial Public Class Form1
         Else
             proc.StartInfo.FileName = filename
         End If
-        If test.Contains("%DRIVE%") Then
-            proc.StartInfo.Arguments = test.Replace("%DRIVE%", Strings.Left(My.Application.Info.DirectoryPath, 2))
+        If argument.Contains("%DRIVE%") Then
+            proc.StartInfo.Arguments = argument.Replace("%DRIVE%", Strings.Left(My.Application.Info.DirectoryPath, 2))
         Else
-            proc.StartInfo.Arguments = test
+            proc.StartInfo.Arguments = argument
         End If
         proc.Start()
         ' einstellungen(5) "True" hides the launcher after a start by the user, not after the
@@ -538,7 +538,7 @@ Partial Public Class Form1
                 ' started.
                 If names(i).ToString = tsi.Text Then
 
-                    test = arguments(i)
+                    argument = arguments(i)
                     Try
 
                         If startfiles(i).ToString.StartsWith("\") Then
@@ -575,7 +575,6 @@ Partial Public Class Form1
         ' The list reloads only once allowed is "true". SuspendLayout and ResumeLayout sit outside
         ' the If, so they always stay paired.
         If allowed = "true" Then
-            allowed = "true"
             If Not names(0) = "" And names.Length > 0 Then
 
                 Try
@@ -785,7 +784,7 @@ Partial Public Class Form1
         End If
 
         'Hotkeys
-        RegisterHotKey(Me.Handle, 9, MOD_ALT, VK_NUMPAD1) 'ALT + Z
+        RegisterHotKey(Me.Handle, 9, MOD_ALT, VK_Z) 'ALT + Z
 
         'Einfügen von Aktionen
         If opening.opened = "false" Then
@@ -802,7 +801,7 @@ Partial Public Class Form1
                             ' ShowDialog is modal, so the start actions run one after another.
                             aktion.ShowDialog()
                         Else
-                            test = action4(i)
+                            argument = action4(i)
                             Try
 
                                 ' nowait is True, so start actions never block the launcher,
@@ -835,8 +834,7 @@ Partial Public Class Form1
                 For Each filename1 In files
 
                     If Not filename1.StartsWith(Strings.Left(My.Application.Info.DirectoryPath, 2)) Then
-                        Dim filename2 As String = filename1
-                        Dim FV As System.Diagnostics.FileVersionInfo = System.Diagnostics.FileVersionInfo.GetVersionInfo(filename2)
+                        Dim FV As System.Diagnostics.FileVersionInfo = System.Diagnostics.FileVersionInfo.GetVersionInfo(filename1)
                         add.TextBox3.Text = filename1
                         add.TextBox1.Text = FV.ProductName
                         ' Without a product name in the version info, the last path segment, the
@@ -855,7 +853,6 @@ Partial Public Class Form1
                         ' With several files, the values of the last one remain.
                         add.Show()
                     Else
-                        Dim filename2 As String = filename1
                         Dim FV As System.Diagnostics.FileVersionInfo = System.Diagnostics.FileVersionInfo.GetVersionInfo(filename1)
                         add.TextBox1.Text = FV.ProductName
                         add.TextBox2.Text = FV.Comments
@@ -915,7 +912,7 @@ Partial Public Class Form1
         Dim l As Integer
         Dim btnindex As Integer
         Dim btn As VistaButton
-        Dim names
+        Dim teile
         btn = CType(sender, VistaButton)
         btnindex = -1
 
@@ -934,8 +931,8 @@ Partial Public Class Form1
                 ' target decides the action. "Category:Name" switches the combo box, and a
                 ' category containing ":" is cut at that character by Split.
                 If ziele(btnindex).StartsWith("Category:") Then
-                    names = ziele(btnindex).Split(":"c)
-                    ComboBox1.SelectedItem = names(1)
+                    teile = ziele(btnindex).Split(":"c)
+                    ComboBox1.SelectedItem = teile(1)
                 ElseIf ziele(btnindex).StartsWith("\") Then
 
 
@@ -1185,7 +1182,7 @@ Partial Public Class Form1
                             aktion.parameter = action4(i)
                             aktion.ShowDialog()
                         Else
-                            test = action4(i)
+                            argument = action4(i)
                             Try
 
                                 startProcess(Strings.Left(Path.GetFullPath(action2(i).Replace("%DRIVE%", Strings.Left(My.Application.Info.DirectoryPath, 2))), Path.GetFullPath(action2(i).Replace("%DRIVE%", Strings.Left(My.Application.Info.DirectoryPath, 2))).Length - (Path.GetFileName(action2(i).Replace("%DRIVE%", Strings.Left(My.Application.Info.DirectoryPath, 2))).Length)), action2(i).Replace("%DRIVE%", Strings.Left(My.Application.Info.DirectoryPath, 2)).ToString, True)
@@ -1216,9 +1213,9 @@ Partial Public Class Form1
         For i = 1 To action.Length - 1
             If action(i).ToString = tsi.Text Then
                 If action4(i).Contains("%DRIVE%") Then
-                    test = action4(i).Replace("%DRIVE%", Strings.Left(My.Application.Info.DirectoryPath, 2))
+                    argument = action4(i).Replace("%DRIVE%", Strings.Left(My.Application.Info.DirectoryPath, 2))
                 Else
-                    test = action4(i)
+                    argument = action4(i)
                 End If
 
                 Dim dpath As String

@@ -26,7 +26,7 @@ Public Class list
     Public bgfarbe
 #End Region
 
-    Public test As String
+    Public argument As String
 
     ''' <summary>
     ''' names, descriptions, category, startfiles and arguments are parallel arrays. The same index
@@ -650,20 +650,20 @@ Public Class list
 
 
     ''' <summary>
-    ''' Relies on test already holding the clicked entry's arguments, because btnArray_Click sets it
-    ''' just before calling.
+    ''' Relies on argument already holding the clicked entry's arguments, because btnArray_Click sets
+    ''' it just before calling.
     ''' </summary>
     Friend Sub startProcess(ByVal path As String, ByVal filename As String, Optional ByVal RunAsAdmin As Boolean = False)
         install.StartInfo.WorkingDirectory = path
         install.StartInfo.FileName = filename
         ' %DRIVE% in arguments is expanded only here at launch, unlike start files, which are
         ' expanded in loaditems.
-        If test.Contains("%DRIVE%") Then
-            install.StartInfo.Arguments = test.Replace("%DRIVE%", Strings.Left(My.Application.Info.DirectoryPath, 2))
+        If argument.Contains("%DRIVE%") Then
+            install.StartInfo.Arguments = argument.Replace("%DRIVE%", Strings.Left(My.Application.Info.DirectoryPath, 2))
 
 
         Else
-            install.StartInfo.Arguments = test
+            install.StartInfo.Arguments = argument
         End If
 
 
@@ -717,8 +717,8 @@ Public Class list
 
         If currentIndex > -1 Then
             Try
-                ' Must be set before startProcess, which reads test for the arguments.
-                test = arguments(currentIndex)
+                ' Must be set before startProcess, which reads argument for the arguments.
+                argument = arguments(currentIndex)
 
                 If startfiles(currentIndex).StartsWith("\") Then
 
