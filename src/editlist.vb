@@ -92,7 +92,7 @@ Public Class editlist
         Me.Close()
     End Sub
 
-    Private Sub add_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub editlist_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Label1.Text = sprachdb.language(60) & ":"
         Label2.Text = sprachdb.language(61) & ":"
         Label3.Text = sprachdb.language(62) & ":"
@@ -176,13 +176,13 @@ Public Class editlist
             TextBox3.Text() = "%DRIVE%" & Microsoft.VisualBasic.Right(OpenFileDialog1.FileName, OpenFileDialog1.FileName.Length - 2)
         End If
 
-        Dim uss As String
-        uss = OpenFileDialog1.FileName()
+        Dim strFilename As String
+        strFilename = OpenFileDialog1.FileName()
         ' Only ".exe" and ".EXE" are read for version info. Any other case, such as ".Exe", takes
         ' the else branch.
-        If (Microsoft.VisualBasic.Right(uss, 4) = ".exe" Or Microsoft.VisualBasic.Right(uss, 4) = ".EXE") Then
+        If (Microsoft.VisualBasic.Right(strFilename, 4) = ".exe" Or Microsoft.VisualBasic.Right(strFilename, 4) = ".EXE") Then
             Dim VersionInfo As FileVersionInfo
-            VersionInfo = FileVersionInfo.GetVersionInfo(uss)
+            VersionInfo = FileVersionInfo.GetVersionInfo(strFilename)
             Try
                 TextBox1.Text = VersionInfo.ProductName
             Catch ex As Exception
@@ -195,7 +195,7 @@ Public Class editlist
             End Try
         Else
             ' The file name without its extension, for example "E:\Docs\a.txt" becomes "a".
-            TextBox1.Text = IO.Path.GetFileNameWithoutExtension(uss)
+            TextBox1.Text = IO.Path.GetFileNameWithoutExtension(strFilename)
         End If
 
 
@@ -219,7 +219,7 @@ Public Class editlist
 
     End Sub
 
-    Private Sub add_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
+    Private Sub editlist_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         Me.Activate()
         TextBox1.Select()
     End Sub
@@ -260,7 +260,7 @@ Public Class editlist
     ''' apply ends with Me.Close, so this runs after both OK and Cancel: the flag is reset and Form1
     ''' is shown either way.
     ''' </summary>
-    Private Sub add_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub editlist_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
         Me.Hide()
         Me.Update()

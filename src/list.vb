@@ -810,17 +810,17 @@ Public Class list
     ''' <summary>
     ''' Draws a one-off outline with CreateGraphics. The next repaint of the button removes it.
     ''' </summary>
-    Friend Sub PaintBorder(ByVal btnarray As Button)
+    Friend Sub PaintBorder(ByVal btn As Button)
         ' An entry whose start file is missing has no tile, so its empty slot gets no border.
-        If btnarray Is Nothing Then Return
+        If btn Is Nothing Then Return
         ' farbeborder holds alpha, red, green and blue in that order, as Color.FromArgb expects.
         Dim pinsel As Pen = New Pen(Color.FromArgb(farbeborder(0), farbeborder(1), farbeborder(2), farbeborder(3)))
 
         Dim pfläche As System.Drawing.Graphics
-        pfläche = btnarray.CreateGraphics
+        pfläche = btn.CreateGraphics
         ' DrawRectangle covers width plus one pixels, so 1 is subtracted to keep the right and
         ' bottom edges inside.
-        pfläche.DrawRectangle(pinsel, 0, 0, btnarray.Size.Width - 1, btnarray.Size.Height - 1)
+        pfläche.DrawRectangle(pinsel, 0, 0, btn.Size.Width - 1, btn.Size.Height - 1)
         pfläche.Dispose()
     End Sub
 
