@@ -56,16 +56,16 @@ Public Class SkinDL
     Private Sub loadnew() ' Lade die skins in die ListBox1
         Dim counter As Single = 1
         Dim allnames As Single = 0
-        Dim pldsknwn As Boolean = False
+        Dim skinknown As Boolean = False
         Do While Not INIAccess.INIRead(My.Application.Info.DirectoryPath & "\uss_data\SkinList.uss", "Skin " & counter, "Name", "") = ""
             Dim loadskin As String = INIAccess.INIRead(My.Application.Info.DirectoryPath & "\uss_data\SkinList.uss", "Skin " & counter, "Name", "")
             For i As Integer = 0 To optionen.LBSkins.Items.Count - 1
                 If loadskin.ToString = optionen.LBSkins.Items.Item(i) Then
-                    pldsknwn = True
+                    skinknown = True
                 End If
             Next
             ' A name from the server is offered only when it names a folder right under Skins.
-            If Not pldsknwn And IO.Path.GetFileName(IO.Path.GetFullPath(My.Application.Info.DirectoryPath & "\uss_data\Skins\" & loadskin)) = loadskin Then
+            If Not skinknown And IO.Path.GetFileName(IO.Path.GetFullPath(My.Application.Info.DirectoryPath & "\uss_data\Skins\" & loadskin)) = loadskin Then
                 ReDim Preserve names(allnames)
                 ReDim Preserve autor(allnames)
                 ReDim Preserve homepage(allnames)
@@ -85,7 +85,7 @@ Public Class SkinDL
                 größe(größe.Length - 1) = INIAccess.INIRead(My.Application.Info.DirectoryPath & "\uss_data\SkinList.uss", "Skin " & counter, "Größe", "")
                 ListBox1.Items.Add(names(names.Length - 1))
             End If
-            pldsknwn = False
+            skinknown = False
             counter += 1
         Loop
         If Me.ListBox1.Items.Count = 0 Then 'Geladene Items prüfen
@@ -100,7 +100,6 @@ MessageBoxIcon.Error)
         SetPB(sprachdb.language(213))
         Label1.Text = sprachdb.language(79)
         Button1.Text = sprachdb.language(203)
-        Dim counter As Single = 1
         loadnew()
         Try
             ListBox1.SelectedIndex = 0 'erste seite laden -> Nachdem Media geladen wurde
@@ -298,7 +297,7 @@ MessageBoxIcon.Error)
         optionen.Enabled = True
     End Sub
     Friend Sub SetPB(ByVal [Text] As String)  'Text in das Pic einfügen
-        Dim font1 As New Font("Arial", "12")
+        Dim font1 As New Font("Arial", 12)
         Dim brush1 As New System.Drawing.SolidBrush(Color.White)
         Dim bm As Image
         bm = My.Resources.skindl

@@ -314,9 +314,7 @@ Public Class bg
                     ' Files outside the program's own drive keep their full path. Files on that
                     ' drive are handled in the Else branch.
                     If Not file.StartsWith(Strings.Left(My.Application.Info.DirectoryPath, 2)) Then
-                        Dim source As String
-                        source = file
-                        Dim di As FileVersionInfo = FileVersionInfo.GetVersionInfo(source)
+                        Dim di As FileVersionInfo = FileVersionInfo.GetVersionInfo(file)
                         add.TextBox3.Text = file
                         add.TextBox1.Text = di.ProductName
                         ' In VB, comparing Nothing with "" is True, so files without version info
@@ -339,8 +337,6 @@ Public Class bg
                         Me.Close()
                         Form1.Close()
                     Else
-                        Dim source As String
-                        source = file
                         Dim di As FileVersionInfo = FileVersionInfo.GetVersionInfo(file)
                         ' The drive prefix, such as "E:", is replaced by the %DRIVE% token in the
                         ' path given to the add dialog.
