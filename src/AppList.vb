@@ -21,15 +21,15 @@ Public Class AppList
 
             ' Seeded non-empty so the first While check passes.
             Dim Items As Object = "test"
-            Dim data11 As String = "test"
+            Dim zeile As String = "test"
             ' ReadLine returns Nothing at end of file, which compares equal to "", so reading
             ' stops at end of file or at the first blank line.
-            While data11 <> ""
-                data11 = reader.ReadLine
-                If data11 = "" Then Exit While
+            While zeile <> ""
+                zeile = reader.ReadLine
+                If zeile = "" Then Exit While
                 ' A line without ";" gets an empty description; a field after the second is
                 ' ignored.
-                Items = (data11 & ";").Split(";"c)
+                Items = (zeile & ";").Split(";"c)
                 If einträge > UBound(panel1) Then ReDim Preserve panel1(einträge), names(einträge), description(einträge), cb(einträge)
 
                 panel1(einträge) = New Panel
@@ -92,11 +92,11 @@ Public Class AppList
                 Exit For
             End If
         Next i
-        If index > -1 AndAlso index > -1 Then
+        If index > -1 Then
             Try
                 ' names.Length is at least 101, so the reset stops with a swallowed exception at the
                 ' first unfilled slot; the highlight below still runs.
-                For i As Integer = 0 To CInt(names.Length) - 1
+                For i As Integer = 0 To names.Length - 1
                     panel1(i).BackColor = Color.White
                     names(i).ForeColor = Color.Black
                     names(i).BackColor = Color.White
@@ -154,7 +154,7 @@ Public Class AppList
                 Exit For
             End If
         Next i
-        If index > -1 AndAlso index > -1 Then
+        If index > -1 Then
             Try
                 For i As Integer = 0 To CInt(einträge) - 1
                     panel1(i).BackColor = Color.White

@@ -795,7 +795,7 @@ Partial Public Class Form1
                 If action3(i) = language(153) Then
                     If My.Computer.FileSystem.FileExists(action2(i).Replace("%DRIVE%", Strings.Left(My.Application.Info.DirectoryPath, 2))) Then
                         If action1(i) = "Yes" Then
-                            aktion.a = action(i)
+                            aktion.aktionsname = action(i)
                             aktion.path = action2(i)
                             aktion.parameter = action4(i)
                             ' ShowDialog is modal, so the start actions run one after another.
@@ -1177,7 +1177,7 @@ Partial Public Class Form1
                 If action3(i) = language(154) Then
                     If My.Computer.FileSystem.FileExists(action2(i).Replace("%DRIVE%", Strings.Left(My.Application.Info.DirectoryPath, 2))) Then
                         If action1(i) = "Yes" Then
-                            aktion.a = action(i)
+                            aktion.aktionsname = action(i)
                             aktion.path = action2(i)
                             aktion.parameter = action4(i)
                             aktion.ShowDialog()

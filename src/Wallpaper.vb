@@ -45,8 +45,7 @@ Public Class Wallpaper
     ''' <returns>Pfad oder "ERR:" mit Fehlerbeschreibung</returns>
     Public Shared Function GetCurrent() As String
         Try
-            Dim result As String = Registry.GetValue("HKEY_CURRENT_USER\Control Panel\Desktop", "Wallpaper", "")
-            Return result
+            Return Registry.GetValue("HKEY_CURRENT_USER\Control Panel\Desktop", "Wallpaper", "")
         Catch
             ' The "ERR:" prefix lets callers tell a failure apart from a path.
             Return "ERR:" & Err.Description

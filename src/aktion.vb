@@ -1,12 +1,12 @@
 Imports System.Runtime.InteropServices
 
 ''' <summary>
-''' Asks before starting the program at path; a is the name shown in the question, parameter the
-''' argument string.
+''' Asks before starting the program at path; aktionsname is the name shown in the question,
+''' parameter the argument string.
 ''' </summary>
 Public Class aktion
     Public ergebnis As Boolean
-    Public a As String
+    Public aktionsname As String
     Public path As String
     Public parameter As String
 
@@ -91,7 +91,7 @@ Public Class aktion
 
     Private Sub aktion_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Sprachtexte setzen
-        TextBox1.Text = language(151).Replace("%p", a)
+        TextBox1.Text = language(151).Replace("%p", aktionsname)
         Me.Text = language(139) & " - USB-Stick-Starter"
         Button1.Text = language(88)
         Button2.Text = language(89)

@@ -22,7 +22,7 @@ Public Class splash
         ' With no SplashInterval set, the timer never starts and only a click closes the splash.
         If INIAccess.INIRead(My.Application.Info.DirectoryPath & "\uss_data\settings.ini", "Einstellungen", "SplashInterval", "") <> "" Then
             ' The setting counts seconds: 3 gives 3000 ms.
-            Me.Timer1.Interval = INIAccess.INIRead(My.Application.Info.DirectoryPath & "\uss_data\settings.ini", "Einstellungen", "SplashInterval", CStr(1)) * 1000
+            Me.Timer1.Interval = INIAccess.INIRead(My.Application.Info.DirectoryPath & "\uss_data\settings.ini", "Einstellungen", "SplashInterval", "1") * 1000
             Me.Timer1.Start()
         End If
     End Sub

@@ -20,13 +20,11 @@ Module sprachdb
     End Sub
 
     Friend Function BildschirmBreite() As Integer
-        Dim iWidth As Integer
-        Dim Screen1 As Single
+        Dim breite As Single
         For i As Integer = 0 To UBound(Screen.AllScreens)
             ' Working-area widths add up, so 1920 + 1280 gives 3200.
-            Screen1 += Screen.AllScreens(i).WorkingArea.Width
+            breite += Screen.AllScreens(i).WorkingArea.Width
         Next
-        iWidth = CInt(Screen1)
-        Return iWidth
+        Return CInt(breite)
     End Function
 End Module

@@ -29,28 +29,28 @@ Public Class start
 
     Private Sub start_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         ''einstellungsdateien schreiben (wichtig!!)
-        Using minimize As New IO.StreamWriter(My.Application.Info.DirectoryPath + "\uss_data\settings.ini", False)
-            minimize.WriteLine("[Einstellungen]")
-            minimize.WriteLine("Language=" + sprache1)
-            minimize.WriteLine("Skin=Standard")
-            minimize.WriteLine("UseCategories=Yes")
-            minimize.WriteLine("ShowDriveState=Yes")
-            minimize.WriteLine("ShowButtons=Yes")
-            minimize.WriteLine("CompactList=No")
-            minimize.WriteLine("AlwaysOnTop=No")
-            minimize.WriteLine("FirstRun=False")
-            minimize.WriteLine("HideOnClick=True")
-            minimize.WriteLine("DriveStateView=Used")
-            minimize.WriteLine("Sorting=None")
-            minimize.WriteLine("WaitForExit=Yes")
-            minimize.WriteLine("[Kategorien]")
+        Using writer As New IO.StreamWriter(My.Application.Info.DirectoryPath + "\uss_data\settings.ini", False)
+            writer.WriteLine("[Einstellungen]")
+            writer.WriteLine("Language=" + sprache1)
+            writer.WriteLine("Skin=Standard")
+            writer.WriteLine("UseCategories=Yes")
+            writer.WriteLine("ShowDriveState=Yes")
+            writer.WriteLine("ShowButtons=Yes")
+            writer.WriteLine("CompactList=No")
+            writer.WriteLine("AlwaysOnTop=No")
+            writer.WriteLine("FirstRun=False")
+            writer.WriteLine("HideOnClick=True")
+            writer.WriteLine("DriveStateView=Used")
+            writer.WriteLine("Sorting=None")
+            writer.WriteLine("WaitForExit=Yes")
+            writer.WriteLine("[Kategorien]")
             ' Category names come from the language table, so they are written in the chosen
             ' language.
-            minimize.WriteLine(sprachdb.language(208))
-            minimize.WriteLine(sprachdb.language(209))
-            minimize.WriteLine(sprachdb.language(210))
-            minimize.WriteLine(sprachdb.language(211))
-            minimize.WriteLine(sprachdb.language(212))
+            writer.WriteLine(sprachdb.language(208))
+            writer.WriteLine(sprachdb.language(209))
+            writer.WriteLine(sprachdb.language(210))
+            writer.WriteLine(sprachdb.language(211))
+            writer.WriteLine(sprachdb.language(212))
         End Using
 
         ' Each close rewrites the default buttons; the four button paths match the folders 127 to
@@ -100,7 +100,6 @@ Public Class start
         ' This runs on every close, including the title bar close button, not only through
         ' NewButton1.
         Form1.Show()
-        Return
     End Sub
 
     Private Sub NewButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NewButton1.Click
