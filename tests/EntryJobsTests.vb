@@ -2,7 +2,7 @@ Imports System.ComponentModel
 Imports System.IO
 
 ''' <summary>
-''' Adding and editing entries, auto-hide and dragging the face (jobs 8, 9, 14 and 16).
+''' Adding and editing entries, auto-hide and dragging the face.
 ''' </summary>
 Public Class EntryJobsTests
     Private Shared Function Open(Optional ByVal extra As String = "") As Form1

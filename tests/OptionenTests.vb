@@ -1,7 +1,7 @@
 Imports System.IO
 
 ''' <summary>
-''' The options window as the main window's tray menu opens it (jobs 21 and 22).
+''' The options window as the main window's tray menu opens it.
 ''' </summary>
 Public Class OptionenTests
     Private Shared Function Open(Optional ByVal entries As String = "[Programm 1]" & vbLf & "Name=Alt" & vbLf & "Kategorie=Büro" & vbLf & "Start=/bin/true" & vbLf) As optionen
