@@ -840,8 +840,8 @@ Partial Public Class Form1
                         ' Without a product name in the version info, the last path segment, the
                         ' file name, is used as the entry name.
                         If FV.ProductName = "" Then
-                            Dim TestArray As Array = filename1.Split("\"c)
-                            add.TextBox1.Text = TestArray(TestArray.Length - 1)
+                            Dim teile As Array = filename1.Split("\"c)
+                            add.TextBox1.Text = teile(teile.Length - 1)
                         End If
                         add.TextBox2.Text = FV.Comments
                         add.names = names
@@ -857,8 +857,8 @@ Partial Public Class Form1
                         add.TextBox1.Text = FV.ProductName
                         add.TextBox2.Text = FV.Comments
                         If FV.ProductName = "" Then
-                            Dim TestArray As Array = filename1.Split("\"c)
-                            add.TextBox1.Text = TestArray(TestArray.Length - 1)
+                            Dim teile As Array = filename1.Split("\"c)
+                            add.TextBox1.Text = teile(teile.Length - 1)
                         End If
                         ' Files on the launcher's own drive are stored with %DRIVE% in place of
                         ' the drive, e.g. "E:\Tools\app.exe" becomes "%DRIVE%\Tools\app.exe", so

@@ -321,9 +321,9 @@ Public Class bg
                         ' also fall back to their file name. For example, "E:\Tools\app.exe" gives
                         ' "app.exe".
                         If di.ProductName = "" Then
-                            Dim zu2 As Array
-                            zu2 = file.Split("\")
-                            add.TextBox1.Text = zu2(zu2.Length - 1)
+                            Dim teile As Array
+                            teile = file.Split("\")
+                            add.TextBox1.Text = teile(teile.Length - 1)
                         End If
                         add.TextBox2.Text = di.Comments
                         addkategorie.category = Form1.category
@@ -344,9 +344,9 @@ Public Class bg
                         add.TextBox3.Text = file
                         add.TextBox1.Text = di.ProductName
                         If di.ProductName = "" Then
-                            Dim zu2 As Array
-                            zu2 = file.Split("\")
-                            add.TextBox1.Text = zu2(zu2.Length - 1)
+                            Dim teile As Array
+                            teile = file.Split("\")
+                            add.TextBox1.Text = teile(teile.Length - 1)
                         End If
                         add.TextBox2.Text = di.Comments
                         addkategorie.category = Form1.category
